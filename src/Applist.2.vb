@@ -13,6 +13,12 @@ Partial Public Class Applist
     Public continue_status As Boolean
     Dim valid_key As Boolean
     Public sub_valid As Boolean
+    Public Main_app_desc As String
+    Public dirv3_old As String
+    Public photo_flag_dir As String
+    Public book_for_folder As String
+    Public sel_yr As String
+    Public sel_tag As String
 
     Friend WithEvents Button31 As System.Windows.Forms.Button
     Friend WithEvents Button32 As System.Windows.Forms.Button

@@ -12,6 +12,25 @@ Partial Public Class Applist_buttons
     Friend WithEvents LinkLabel2 As System.Windows.Forms.LinkLabel
     Friend WithEvents CheckBox2 As System.Windows.Forms.CheckBox
     Friend WithEvents Buttonhead As System.Windows.Forms.Button
+    Friend WithEvents Buttonphoto As System.Windows.Forms.Button
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Button31 As System.Windows.Forms.Button
+    Friend WithEvents Button32 As System.Windows.Forms.Button
+    Friend WithEvents Button33 As System.Windows.Forms.Button
+    Friend WithEvents Button34 As System.Windows.Forms.Button
+    Friend WithEvents Button35 As System.Windows.Forms.Button
+    Friend WithEvents Button36 As System.Windows.Forms.Button
+    Friend WithEvents Button37 As System.Windows.Forms.Button
+    Friend WithEvents Button38 As System.Windows.Forms.Button
+    Friend WithEvents Button39 As System.Windows.Forms.Button
+    Friend WithEvents Button40 As System.Windows.Forms.Button
+    Public dirv3_old As String
+    Public main_dir As String
+    Public photo_dir As String
+    Public photo_data_dir As String
+    Public first_time_install As Boolean
+    Public continue_status As Boolean
+    Public photo_first_time As Boolean
 
     Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 

@@ -4,6 +4,13 @@ Partial Public Class dts1
     Inherits System.Windows.Forms.Form
 
     Public app_name As String
+    Public main_app As String
+    Public app_folder As String
+    Public dir As String
+    Public dirv3 As String
+    Public max_allowed As Integer
+    Public trial_days As Integer
+    Public prev_sort_num As Integer
     Public LabelApp As System.Windows.Forms.Label
 
     ''' <summary>

@@ -4,7 +4,7 @@ Imports System.Xml
 Partial Public Class dts1
     Inherits System.Windows.Forms.Form
 
-    Public Key As Byte()
+    Public Key(7) As Byte
 
 
     ''' <summary>

@@ -7,7 +7,7 @@ Imports System.Security.Cryptography
 Partial Public Class dts1
     Inherits System.Windows.Forms.Form
 
-    Public iv() As Byte
+    Public iv() As Byte = {&H12, &H34, &H56, &H78, &H90, &HAB, &HCD, &HEF}
     Dim chkbox_enc As CheckBox
     Public password As String
 
@@ -199,7 +199,7 @@ Partial Public Class dts1
                 If open_file_dialog.FileName.Substring(open_file_dialog.FileName.LastIndexOf(".") + 1) = "xml" Then
                     MsgBox("Attachments cannot be .xml files.")
                 Else
-                    file_path = file_path & " " & open_file_dialog.FileName.Substring(open_file_dialog.FileName.LastIndexOf("\") + 1)
+                    file_path = file_path & " " & IO.Path.GetFileName(open_file_dialog.FileName)
                     If Not File.Exists(file_path) Then
                         File.Copy(open_file_dialog.FileName, file_path)
                         Call fill_list()
@@ -360,7 +360,7 @@ Partial Public Class dts1
         End If
     End Sub
 
-    Private Sub ButtonShowAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonShowAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonShowAll.Click
         TextBoxSearch.Text = ""
         For Each list As Object In ListView1.Items
             list.checked = False
@@ -368,34 +368,34 @@ Partial Public Class dts1
         Call fill_list()
     End Sub
 
-    Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
         If MsgBox("If all data has been saved, please click ok to quit", MsgBoxStyle.OkCancel, "Exit Data Tracking Apps") = MsgBoxResult.Ok Then
             Me.Close()
             System.Windows.Forms.Application.Exit()
         End If
     End Sub
 
-    Private Sub PrintCurrentRecordToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PrintCurrentRecordToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintCurrentRecordToolStripMenuItem.Click
         Call ButtonPrint_Click(sender, e)
     End Sub
 
-    Private Sub PrintAllRecordsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Call ButtonDelete_Click(sender, e)
+    Private Sub PrintAllRecordsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintAllRecordsToolStripMenuItem.Click
+        Call buttonall_click()
     End Sub
 
-    Private Sub EmailCurrentRecordToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EmailCurrentRecordToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EmailCurrentRecordToolStripMenuItem.Click
         Call ButtonEmail_Click(sender, e)
     End Sub
 
-    Private Sub ExportCheckedItemsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ExportCheckedItemsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportCheckedItemsToolStripMenuItem.Click
         Call ButtonAllData_Click(sender, e)
     End Sub
 
-    Private Sub SearchToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SearchToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchToolStripMenuItem.Click
         Call ButtonGo_Click(sender, e)
     End Sub
 
-    Private Sub CheckAllRecordsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckAllRecordsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckAllRecordsToolStripMenuItem.Click
         If CheckBox2.Checked = True Then
             CheckBox2.Checked = False
         Else
@@ -487,15 +487,15 @@ Partial Public Class dts1
 
     '<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<File Encryption and Decryption>>
 
-    Private Sub FoldersWorkflowToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FoldersWorkflowToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FoldersWorkflowToolStripMenuItem.Click
         Call ButtonWorkflow_Click(sender, e)
     End Sub
 
-    Private Sub ToDoListsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToDoListsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToDoListsToolStripMenuItem.Click
         Call ButtonToDo_Click(sender, e)
     End Sub
 
-    Private Sub PastDueToDoListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PastDueToDoListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PastDueToDoListToolStripMenuItem.Click
         Call buttontodoALL_Click()
     End Sub
 
@@ -517,29 +517,29 @@ Partial Public Class dts1
         Return foundNode
     End Function
 
-    Private Sub DueWithin30DaysToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DueWithin30DaysToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DueWithin30DaysToolStripMenuItem.Click
         buttontodo_duein30_Click()
     End Sub
 
-    Private Sub RegisterToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RegisterToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RegisterToolStripMenuItem1.Click
         System.Diagnostics.Process.Start("http://www.vendor.example/register.aspx")
     End Sub
 
 
-    Private Sub VisitWebsiteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub VisitWebsiteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VisitWebsiteToolStripMenuItem.Click
         System.Diagnostics.Process.Start("http://www.vendor.example")
     End Sub
 
 
-    Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
         My.Forms.AboutBox1.ShowDialog()
     End Sub
 
-    Private Sub OnlineHelpToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnlineHelpToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OnlineHelpToolStripMenuItem.Click
         System.Diagnostics.Process.Start("http://www.vendor.example/products/help_main.aspx?id=" & LabelApp.Text)
     End Sub
 
-    Private Sub PasswordProtectionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PasswordProtectionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasswordProtectionToolStripMenuItem.Click
         MsgBox("Use Main Screen link to set password. This password cannot be reset since it is also used for encrypting data." & Chr(13) & " Encrypted data will be lost if password is forgotten. Please store password in a safe place. ", , "Help on Password Protection")
     End Sub
 
@@ -547,11 +547,11 @@ Partial Public Class dts1
         MsgBox("Use Save Encrypted button for more secure storage for specific data records. By using this, you can store encrypted data so it is totally secure." & Chr(13) & " Encryption is done using the Password set and data will be lost if password is forgotten." & Chr(13) & "Data inside the files is encrypted but the filename (using the first 3 fields) is not and can be read directly from Windows. Please store sensitive data in fields 4 through 13.", , "Help Encrypting data")
     End Sub
 
-    Private Sub CustomAppsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CustomAppsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustomAppsToolStripMenuItem.Click
         MsgBox("Custom Apps allow you to store your data your way. Create your own template for any data you want to store and all the software features are then available for your custom data." & Chr(13) & " 10 Custom templates are available, however each one has to be bought seperately from http://www.vendor.example .", , "Help on Custom Apps")
     End Sub
 
-    Private Sub UnlockingAppsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UnlockingAppsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UnlockingAppsToolStripMenuItem.Click
         MsgBox("Buy unlock key from http://www.vendor.example", , "Help on Unlocking Apps")
     End Sub
 

@@ -89,7 +89,7 @@ Partial Public Class dts1
         ButtonGo_Click(sender, e)
     End Sub
 
-    Private Sub BuyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BuyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BuyToolStripMenuItem.Click
         maxlimit.ShowDialog()
     End Sub
 
@@ -216,7 +216,7 @@ Partial Public Class dts1
             Case 66
                 url_string = url_string.Replace("v7", "v13").Replace("v8", "v14")
             Case 67
-                url_string = url_string.Replace("v12", "v13").Replace("v13", "v14")
+                url_string = url_string.Replace("v13", "v14").Replace("v12", "v13")
             Case 68
                 url_string = url_string.Replace("v13", "v15").Replace("v12", "v14").Replace("v11", "v13")
 

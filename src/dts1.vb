@@ -36,7 +36,7 @@ Partial Public Class dts1
     End Sub
 
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         dir = "C:/"
         dirv3 = Applist.dirv3
         maindirprint = dirv3 & "print/"
@@ -49,7 +49,7 @@ Partial Public Class dts1
             Set_temp_file_business()
             Set_temp_file_sports()
             'set up for app type (Business, Social, Sports, custom)
-            If LabelApp.Text.Substring(0, 14) = "EvraNo Cus" Then
+            If LabelApp.Text.Substring(0, 10) = "EvraNo Cus" Then
                 Call Custom.ShowDialog()
             End If
 
@@ -209,7 +209,7 @@ Partial Public Class dts1
     End Sub
 
 
-    Private Sub ListView1_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub ListView1_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView1.ColumnClick
         sort_col = e.Column
 
         Select Case sort_col
@@ -264,7 +264,7 @@ Partial Public Class dts1
     End Sub
 
 
-    Private Sub ListView1_ItemActivate(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ListView1_ItemActivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.ItemActivate
         Dim fileToLoad As String
         If ListView1.Items.Count > 0 Then
             If ListView1.SelectedItems(0).SubItems(2).Text = "" Then
@@ -335,11 +335,11 @@ Partial Public Class dts1
     End Sub
 
 
-    Private Sub ButtonWorkflow_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonWorkflow_Click(sender As Object, e As EventArgs) Handles ButtonWorkflow.Click
         workflow.ShowDialog()
     End Sub
 
-    Private Sub ButtonToDo_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonToDo_Click(sender As Object, e As EventArgs) Handles ButtonToDo.Click
         todo.ShowDialog()
     End Sub
 

@@ -1,0 +1,162 @@
+''' <summary>
+''' Test scaffolding: each test works in a fresh scratch folder (the program's "C:/..." tree lands
+''' there), starts from fresh default forms, and answers the modal dialogs a job opens with a
+''' timer, the way a user would. xdg-open, to which the program hands addresses and reports, is
+''' replaced on PATH by a script that only logs what it was handed.
+''' </summary>
+Friend Module Ui
+    ''' <summary>What each answered dialog showed: its title, its labels and a message box's text.</summary>
+    Public ReadOnly Shown As New List(Of String)
+    Private ReadOnly steps As New Queue(Of Action(Of Form))
+    Private ReadOnly handled As New HashSet(Of Form)
+    Private failure As Exception
+    Private ReadOnly opened_log As String = Path.Combine(Path.GetTempPath(), "dta-tests-bin", "opened.log")
+
+    ''' <summary>Fresh scratch folder as the current folder, fresh default forms, empty logs.</summary>
+    Public Function NewScratch() As String
+        Reset_forms()
+        Dim bin As String = Path.GetDirectoryName(opened_log)
+        Directory.CreateDirectory(bin)
+        File.WriteAllText(Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$@"" >> '" & opened_log & "'" & vbLf)
+        Process.Start("chmod", "+x """ & Path.Combine(bin, "xdg-open") & """").WaitForExit()
+        If Not Environment.GetEnvironmentVariable("PATH").StartsWith(bin) Then
+            Environment.SetEnvironmentVariable("PATH", bin & ":" & Environment.GetEnvironmentVariable("PATH"))
+        End If
+        File.WriteAllText(opened_log, "")
+        Dim scratch As String = Path.Combine(Path.GetTempPath(), "dta-test-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(scratch)
+        Directory.SetCurrentDirectory(scratch)
+        Shown.Clear()
+        Return scratch
+    End Function
+
+    ''' <summary>Disposes every default form instance, so the next use builds a new one.</summary>
+    Public Sub Reset_forms()
+        Dim forms As Object = Data_Tracking_App.My.MyProject.Forms
+        For Each p As Reflection.PropertyInfo In forms.GetType().GetProperties()
+            If GetType(Form).IsAssignableFrom(p.PropertyType) AndAlso p.CanWrite Then p.SetValue(forms, Nothing, Nothing)
+        Next
+    End Sub
+
+    ''' <summary>What xdg-open was handed so far, one line each.</summary>
+    Public Function Opened() As String()
+        Threading.Thread.Sleep(300)
+        Return File.ReadAllLines(opened_log)
+    End Function
+
+    ''' <summary>The main window as the program starts it; the splash (and on the first start the
+    ''' welcome screen) is answered by Continue/OK, then the given answers follow.</summary>
+    Public Function Start_main(ByVal ParamArray answers() As Action(Of Form)) As Data_Tracking_App.Applist
+        Dim main As Data_Tracking_App.Applist = Data_Tracking_App.My.MyProject.Forms.Applist
+        Run(Sub() main.Show(), answers)
+        Return main
+    End Function
+
+    ''' <summary>Runs the job here; each modal dialog it opens goes, newest first, to the next
+    ''' answer. Fails when an answer fails, a dialog comes that no answer is left for, or an answer
+    ''' is left over.</summary>
+    Public Sub Run(ByVal job As Action, ByVal ParamArray answers() As Action(Of Form))
+        steps.Clear()
+        handled.Clear()
+        failure = Nothing
+        For Each a As Action(Of Form) In answers
+            steps.Enqueue(a)
+        Next
+        Dim t As New Timer With {.Interval = 40}
+        AddHandler t.Tick, AddressOf Tick
+        t.Start()
+        Try
+            job()
+            Application.DoEvents()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+        If failure IsNot Nothing Then Throw New Exception(failure.Message & " | dialogs: " & String.Join(" / ", Shown), failure)
+        Assert.True(steps.Count = 0, steps.Count & " expected dialog(s) did not open; dialogs: " & String.Join(" / ", Shown))
+    End Sub
+
+    Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
+        Dim top As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
+        If top Is Nothing OrElse handled.Contains(top) Then Return
+        handled.Add(top)
+        Shown.Add(Describe(top))
+        If steps.Count = 0 Then
+            If failure Is Nothing Then failure = New Exception("Unexpected dialog: " & Describe(top))
+            top.Close()
+            Return
+        End If
+        Dim answer As Action(Of Form) = steps.Dequeue()
+        top.BeginInvoke(New MethodInvoker(
+            Sub()
+                Try
+                    answer(top)
+                Catch ex As Exception
+                    If failure Is Nothing Then failure = ex
+                    top.Close()
+                End Try
+            End Sub))
+    End Sub
+
+    Public Function Describe(ByVal f As Form) As String
+        Dim parts As New List(Of String) From {f.Text}
+        Dim message As Reflection.FieldInfo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        If message IsNot Nothing Then parts.Add(CStr(message.GetValue(f)))
+        For Each c As Control In All(f)
+            If TypeOf c Is Label Then parts.Add(c.Text)
+        Next
+        Return String.Join(" | ", parts)
+    End Function
+
+    ''' <summary>Every control under the given one.</summary>
+    Public Function All(ByVal parent As Control) As List(Of Control)
+        Dim found As New List(Of Control)
+        For Each c As Control In parent.Controls
+            found.Add(c)
+            found.AddRange(All(c))
+        Next
+        Return found
+    End Function
+
+    ' --- answers ---
+
+    ''' <summary>Clicks the button with this caption (a message box's OK, Yes, No, Cancel ...).</summary>
+    Public Function Click(ByVal caption As String) As Action(Of Form)
+        Return Sub(f) All(f).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = caption).PerformClick()
+    End Function
+
+    ''' <summary>Types into an InputBox (or any form's first text box) and clicks OK.</summary>
+    Public Function Enter_text(ByVal text As String, Optional ByVal caption As String = "OK") As Action(Of Form)
+        Return Sub(f)
+                   All(f).OfType(Of TextBox)().First().Text = text
+                   Click(caption)(f)
+               End Sub
+    End Function
+
+    ''' <summary>Ticks the form's check box, then clicks the button.</summary>
+    Public Function Tick_and(ByVal caption As String) As Action(Of Form)
+        Return Sub(f)
+                   All(f).OfType(Of CheckBox)().First().Checked = True
+                   Click(caption)(f)
+               End Sub
+    End Function
+
+    ''' <summary>Checks that the dialog shows this text, then clicks the button.</summary>
+    Public Function Says(ByVal text As String, Optional ByVal caption As String = "OK") As Action(Of Form)
+        Return Sub(f)
+                   Assert.Contains(text, Describe(f))
+                   Click(caption)(f)
+               End Sub
+    End Function
+
+    ''' <summary>Raises a link label's or menu item's click, as a user's click does.</summary>
+    Public Sub Activate(ByVal target As Object)
+        If TypeOf target Is LinkLabel Then
+            Dim link As LinkLabel = CType(target, LinkLabel)
+            Dim raise As Reflection.MethodInfo = GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+            raise.Invoke(link, New Object() {New LinkLabelLinkClickedEventArgs(link.Links(0))})
+        Else
+            CType(target, ToolStripItem).PerformClick()
+        End If
+    End Sub
+End Module
