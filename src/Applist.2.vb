@@ -8,7 +8,7 @@ Partial Public Class Applist
     Public photo_first_time As Boolean
     Public dir As String
     Public dirv3 As String
-    Public Key() As Byte
+    Public Key(7) As Byte
     Public password As String
     Public continue_status As Boolean
     Dim valid_key As Boolean
@@ -385,7 +385,7 @@ Partial Public Class Applist
     End Sub
 
     Private Sub LinkLabel9_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel9.LinkClicked
-        System.Diagnostics.Process.Start("http://www.GardeDex.com")
+        subs.start_file("http://www.GardeDex.com")
     End Sub
 
     ''' <summary>
@@ -454,7 +454,7 @@ Partial Public Class Applist
         If dts.max_allowed = 20000 Then
             valid_key = True
             set_stages(dts.app_name)
-            If dts1.app_folder.Substring(0, 14) = "EvraNo Cus" Then
+            If dts1.app_folder.Substring(0, 10) = "EvraNo Cus" Then
                 If Not File.Exists(dts1.subdirkey + "temp.xml") Then
                     ' A custom tracker has no temp.xml until it has been set up. The first open
                     ' therefore shows the setup form and relabels the buttons instead of opening

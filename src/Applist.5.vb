@@ -8,7 +8,7 @@ Partial Public Class Applist
     Public ref_emailid As String
 
     Private Sub PurchaseAnyAppOnSaleToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles PurchaseAnyAppOnSaleToolStripMenuItem.Click
-        Process.Start("http://www.EvraNo.example/paymentsale.aspx?src=app46")
+        subs.start_file("http://www.EvraNo.example/paymentsale.aspx?src=app46")
     End Sub
 
     Private Sub AboutToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles AboutToolStripMenuItem.Click
@@ -34,7 +34,7 @@ Partial Public Class Applist
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        Process.Start("http://www.GardeDex.example?src=main_link&app_id=" & default_id & "#online")
+        subs.start_file("http://www.GardeDex.example?src=main_link&app_id=" & default_id & "#online")
     End Sub
 
     Private Sub Buttonhead_Click(sender As System.Object, e As System.EventArgs) Handles Buttonhead.Click
@@ -52,7 +52,7 @@ Partial Public Class Applist
     End Sub
 
     Private Sub call_online_app(app_id)
-        Process.Start("http://www.GardeDex.example/default.aspx?app_id=" & app_id & "#online")
+        subs.start_file("http://www.GardeDex.example/default.aspx?app_id=" & app_id & "#online")
 
     End Sub
 
@@ -91,20 +91,20 @@ Partial Public Class Applist
 
 
     Private Sub LinkLabel14_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel14.LinkClicked
-        Process.Start("http://www.GardeDex.example/create_app.aspx")
+        subs.start_file("http://www.GardeDex.example/create_app.aspx")
     End Sub
 
     Private Sub Button41_Click_1(sender As Object, e As EventArgs) Handles Button41.Click
-        Process.Start("http://www.GardeDex.example/Health_Records_book/Default.aspx")
+        subs.start_file("http://www.GardeDex.example/Health_Records_book/Default.aspx")
     End Sub
 
     Private Sub Button42_Click(sender As System.Object, e As System.EventArgs) Handles Button42.Click
 
-        Process.Start("http://www.GardeDex.example/data_tracking_book/Default.aspx")
+        subs.start_file("http://www.GardeDex.example/data_tracking_book/Default.aspx")
     End Sub
 
     Private Sub LinkLabel2_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
-        Process.Start("http://www.GardeDex.example")
+        subs.start_file("http://www.GardeDex.example")
     End Sub
 
     Private Sub ExtendTrialToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ExtendTrialToolStripMenuItem.Click
@@ -123,7 +123,7 @@ Partial Public Class Applist
     End Sub
 
     Private Sub LinkLabel15_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel15.LinkClicked
-        Process.Start("http://www.GardeDex.example/paymentsale.aspx?src=extend_trial_main")
+        subs.start_file("http://www.GardeDex.example/paymentsale.aspx?src=extend_trial_main")
     End Sub
 
     Private Sub UnlockAllAppsSubscriptionToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles UnlockAllAppsSubscriptionToolStripMenuItem.Click
@@ -213,11 +213,11 @@ Partial Public Class Applist
     End Sub
 
     Private Sub LinkLabel16_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel16.LinkClicked
-        Process.Start("http://www.GardeDex.example/paymentsale.aspx?src=subscription_main")
+        subs.start_file("http://www.GardeDex.example/paymentsale.aspx?src=subscription_main")
     End Sub
 
     Private Sub LinkLabel17_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel17.LinkClicked
-        Process.Start("http://www.GardeDex.example/Login_required/subscriber_key.aspx?src=main")
+        subs.start_file("http://www.GardeDex.example/Login_required/subscriber_key.aspx?src=main")
     End Sub
 
     Private Sub Button43_Click(sender As System.Object, e As System.EventArgs) Handles Button43.Click
@@ -252,7 +252,7 @@ Partial Public Class Applist
             num_days = 30
         End If
         dts.subdir = subdir
-        dts.subdirkey = subdir & "key\"
+        dts.subdirkey = subdir & "key/"
         dts.key_num = key_num
         dts.key_den = key_den
         dts.trial_days = num_days
@@ -347,7 +347,7 @@ Partial Public Class Applist
             num_days = 30
         End If
         dts.subdir = subdir
-        dts.subdirkey = subdir & "key\"
+        dts.subdirkey = subdir & "key/"
         dts.key_num = key_num
         dts.key_den = key_den
         dts.trial_days = num_days
@@ -412,13 +412,14 @@ Partial Public Class Applist
     Private Sub PaidForByAReferralToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles PaidForByAReferralToolStripMenuItem.Click
         ref_emailid = InputBox("Enter emailid of the person who referred this to you and has agreed to pay your subscription")
         If ref_emailid > "" Then
+            subs.cd(dirv3 & "key/")
             Dim fs2 As New System.IO.FileStream(dirv3 & "key/ref.txt", System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.Write)
             Dim s2 As New System.IO.StreamWriter(fs2)
             s2.WriteLine(ref_emailid)
             s2.Close()
             fs2.Close()
             MsgBox("Press OK and a browser will open with www.GardeDex.example. Register for a free account and you will be setup to access ALL apps as long as your referrer allows.")
-            Process.Start("http://www.GardeDex.example/register.aspx?refer_emailid=" & Uri.EscapeDataString(ref_emailid))
+            subs.start_file("http://www.GardeDex.example/register.aspx?refer_emailid=" & Uri.EscapeDataString(ref_emailid))
             WebBrowser1.Navigate("http://www.GardeDex.example/ads/ref_ad1.aspx?ref=" & Uri.EscapeDataString(ref_emailid))
             WebBrowser1.Visible = True
             Label8.Visible = True
@@ -464,7 +465,7 @@ Partial Public Class Applist
             num_days = 30
         End If
         dts.subdir = subdir
-        dts.subdirkey = subdir & "key\"
+        dts.subdirkey = subdir & "key/"
         dts.key_num = key_num
         dts.key_den = key_den
         dts.trial_days = num_days

@@ -56,6 +56,10 @@ Partial Public Class Applist
         dir = "C:/EvraNo Data Tracking Apps/"
         dirv3 = dir & "EvraNo Data Tracking Apps v3/" 'dir location extension to get updated files - for upgrades
         dirv3_old = "C:/EvraNo Data Tracking Apps v3/" 'dir location extension to get updated files - for upgrades
+        main_dir = dir
+        photo_dir = main_dir & "Photo Organizer by EvraNo/" 'the organiser's own folder, its trial runs from here
+        photo_data_dir = photo_dir & "PhotoBooks/" 'every subfolder is a PhotoBook
+        photo_flag_dir = photo_dir & "settings/" 'flags of the tips not to show again
         first_time_install = False
         subs.cd(dir)
 
@@ -99,6 +103,9 @@ Partial Public Class Applist
         DirectCast(arr(0), Button).Font = New Font("", 16)
         ' The splash is modal, so the password check waits until it closes.
         flash99.ShowDialog()
+        If first_time_install Then
+            Benefits.ShowDialog()
+        End If
 
         ' A password is asked for only when pwd.txt exists.
         If File.Exists(dirv3 & "key/pwd.txt") = True Then
@@ -109,8 +116,7 @@ Partial Public Class Applist
             End If
         End If
         dts1.password = dts.password
-        ' Windows treats "\" and "/" alike, so this tests the same file that is opened below.
-        If File.Exists(dirv3 & "key\ref.txt") = True Then
+        If File.Exists(dirv3 & "key/ref.txt") = True Then
             Dim fstr1 As New FileStream(dirv3 & "key/ref.txt", FileMode.Open, FileAccess.Read)
             Dim str1 As New StreamReader(fstr1)
             str1.BaseStream.Seek(0, SeekOrigin.Begin)

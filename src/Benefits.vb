@@ -7,6 +7,6 @@ Public Class Benefits
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
 
         ' Opens the subscription page in the user's default browser through the shell.
-        System.Diagnostics.Process.Start("http://www.EvraNo.com/subscribe.aspx")
+        subs.start_file("http://www.EvraNo.com/subscribe.aspx")
     End Sub
 End Class

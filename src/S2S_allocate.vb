@@ -293,7 +293,7 @@ Public Class S2s_allocate
         filephy = New StreamWriter(S2S_main.data1_dir_base & "print_budget.html")
         filephy.Write(w)
         filephy.Close()
-        System.Diagnostics.Process.Start(S2S_main.data1_dir_base & "print_budget.html")
+        subs.start_file(S2S_main.data1_dir_base & "print_budget.html")
     End Sub
 
     Private Sub LinkLabel7_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel7.LinkClicked

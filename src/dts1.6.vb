@@ -133,7 +133,7 @@ Partial Public Class dts1
                 End If
             Next
             sw.Close()
-            System.Diagnostics.Process.Start(maindirprint & "Print_Selections.txt")
+            subs.start_file(maindirprint & "Print_Selections.txt")
         Else
             MsgBox("Please check at least 1 item from the list below and try again.")
         End If
@@ -178,7 +178,7 @@ Partial Public Class dts1
             Next
             sw.Close()
             MsgBox("A Text file with data selected should open. Please email file using your preferred email option")
-            System.Diagnostics.Process.Start(subdirkey & LabelApp.Text & ".txt")
+            subs.start_file(subdirkey & LabelApp.Text & ".txt")
         Else
             MsgBox("Please check at least 1 item from the list below and try again.")
         End If
@@ -268,7 +268,7 @@ Partial Public Class dts1
 
             sw_all.Write("</table></body></html>")
             sw_all.Close()
-            System.Diagnostics.Process.Start(maindirprint & "showall.html")
+            subs.start_file(maindirprint & "showall.html")
         Else
             MsgBox("No data records available for this App.")
         End If
@@ -330,7 +330,7 @@ Partial Public Class dts1
 
             sw_all.Write("</table></body></html>")
             sw_all.Close()
-            System.Diagnostics.Process.Start(maindirprint & "exportall.html")
+            subs.start_file(maindirprint & "exportall.html")
         Else
             MsgBox("Please check at least 1 item from the list below and try again.")
         End If
@@ -340,7 +340,7 @@ Partial Public Class dts1
         Dim sw As New StreamWriter(maindirprint & "Reading_mode.txt")
         sw.Write(for_clipboard)
         sw.Close()
-        System.Diagnostics.Process.Start(maindirprint & "Reading_mode.txt")
+        subs.start_file(maindirprint & "Reading_mode.txt")
     End Sub
 
     Private Sub ButtonGo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -522,12 +522,12 @@ Partial Public Class dts1
     End Sub
 
     Private Sub RegisterToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RegisterToolStripMenuItem1.Click
-        System.Diagnostics.Process.Start("http://www.vendor.example/register.aspx")
+        subs.start_file("http://www.vendor.example/register.aspx")
     End Sub
 
 
     Private Sub VisitWebsiteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VisitWebsiteToolStripMenuItem.Click
-        System.Diagnostics.Process.Start("http://www.vendor.example")
+        subs.start_file("http://www.vendor.example")
     End Sub
 
 
@@ -536,7 +536,7 @@ Partial Public Class dts1
     End Sub
 
     Private Sub OnlineHelpToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OnlineHelpToolStripMenuItem.Click
-        System.Diagnostics.Process.Start("http://www.vendor.example/products/help_main.aspx?id=" & LabelApp.Text)
+        subs.start_file("http://www.vendor.example/products/help_main.aspx?id=" & LabelApp.Text)
     End Sub
 
     Private Sub PasswordProtectionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasswordProtectionToolStripMenuItem.Click

@@ -101,7 +101,7 @@ Partial Public Class dts1
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         ' The site receives the values as numbered query fields, with src and app_id fixed ahead
-        ' of them. Process.Start passes the URL to the shell, so it opens in the default browser.
+        ' of them. subs.start_file passes the URL to the shell, so it opens in the default browser.
         Dim url_string As String = "http://www.GardeDex.com?src=download_detail&app_id=" & online_app_id
         Dim start_counter As Integer = 1
         ' Rows are label/value control pairs taken in order, so the count must be even or Item(i +
@@ -223,7 +223,7 @@ Partial Public Class dts1
         End Select
 
 
-        System.Diagnostics.Process.Start(url_string)
+        subs.start_file(url_string)
     End Sub
 
 End Class

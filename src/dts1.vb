@@ -150,7 +150,7 @@ Partial Public Class dts1
         Next
         file.Close()
         If System.IO.File.Exists(maindirprint & "Todo_pastdue.txt") = True Then
-            System.Diagnostics.Process.Start(maindirprint & "Todo_pastdue.txt")
+            subs.start_file(maindirprint & "Todo_pastdue.txt")
         End If
 
     End Sub
@@ -187,7 +187,7 @@ Partial Public Class dts1
 
         file.Close()
         If System.IO.File.Exists(maindirprint & "Todo_duewithin30days.txt") Then
-            System.Diagnostics.Process.Start(maindirprint & "Todo_duewithin30days.txt")
+            subs.start_file(maindirprint & "Todo_duewithin30days.txt")
         End If
 
     End Sub
@@ -275,7 +275,7 @@ Partial Public Class dts1
             End If
             If Not fileToLoad.Substring(fileToLoad.IndexOf(".") + 1) = "xml" Then
                 If MessageBox.Show("Open file in associated application for the type of file", "Open file", MessageBoxButtons.OKCancel, MessageBoxIcon.None, MessageBoxDefaultButton.Button1) = System.Windows.Forms.DialogResult.OK Then
-                    System.Diagnostics.Process.Start(subdir & fileToLoad)
+                    subs.start_file(subdir & fileToLoad)
                 Else
                     Exit Sub
                 End If

@@ -15,7 +15,7 @@ Public Class flash99
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         ' Opens the payment page in the browser and leaves the splash open.
-        System.Diagnostics.Process.Start("http://www.GardeDex.com/paymentsale.aspx?src=flash_screen")
+        subs.start_file("http://www.GardeDex.com/paymentsale.aspx?src=flash_screen")
 
     End Sub
 End Class

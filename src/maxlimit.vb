@@ -53,7 +53,7 @@ Public Class maxlimit
     End Sub
 
     Private Sub LinkLabel4_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel4.LinkClicked
-        System.Diagnostics.Process.Start("http://www.GardeDex.example/paymentsale.aspx?src=buy_purchase_key")
+        subs.start_file("http://www.GardeDex.example/paymentsale.aspx?src=buy_purchase_key")
     End Sub
 
     Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
@@ -87,17 +87,17 @@ Public Class maxlimit
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        System.Diagnostics.Process.Start("http://www.GardeDex.example/paymentsale.aspx?src=extend_trial_max")
+        subs.start_file("http://www.GardeDex.example/paymentsale.aspx?src=extend_trial_max")
         Close()
     End Sub
 
     Private Sub LinkLabel16_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel16.LinkClicked
-        System.Diagnostics.Process.Start("http://www.GardeDex.example/paymentsale.aspx?src=subscription_max")
+        subs.start_file("http://www.GardeDex.example/paymentsale.aspx?src=subscription_max")
         Close()
     End Sub
 
     Private Sub LinkLabel3_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel3.LinkClicked
-        System.Diagnostics.Process.Start("http://www.GardeDex.example/Login_required/subscriber_key.aspx?src=max")
+        subs.start_file("http://www.GardeDex.example/Login_required/subscriber_key.aspx?src=max")
         Me.Close()
     End Sub
 End Class

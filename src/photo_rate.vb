@@ -323,7 +323,7 @@ Public Class photo_rate
 
                 sw.Close()
 
-                Process.Start(Applist.photo_data_dir & "photobook.html")
+                subs.start_file(Applist.photo_data_dir & "photobook.html")
 
             Else
                 MsgBox("No photos found for PhotoBook. Please check the Year selection for PhotoBook on top.")

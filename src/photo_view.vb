@@ -104,7 +104,7 @@ Public Class photo_view
     End Sub
     Private Sub flink3_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
         Dim test4 As LinkLabel.Link = e.Link
-        Process.Start(test4.LinkData)
+        subs.start_file(test4.LinkData)
     End Sub
     Private Sub flink_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
 
@@ -202,7 +202,7 @@ Public Class photo_view
 
                 sw.Write("</table></body></html>")
                 sw.Close()
-                System.Diagnostics.Process.Start(Applist.photo_data_dir & "photobook.html")
+                subs.start_file(Applist.photo_data_dir & "photobook.html")
             Else
                 MsgBox("No photos found for PhotoBook. Please check the Year selection for PhotoBook on top.")
             End If
@@ -265,7 +265,7 @@ Public Class photo_view
 
         sw.Write("</table></body></html>")
         sw.Close()
-        System.Diagnostics.Process.Start(photo_rate.dir1 & "photobook.html")
+        subs.start_file(photo_rate.dir1 & "photobook.html")
 
     End Sub
 

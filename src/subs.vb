@@ -21,6 +21,18 @@ Module subs
     End Sub
 
     ''' <summary>
+    ''' Hands a file or a web address to the program the desktop opens it with. On Linux, Mono's
+    ''' own shell start gives up before it tries xdg-open, so xdg-open is started directly there.
+    ''' </summary>
+    Public Sub start_file(ByVal target As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start(New ProcessStartInfo("xdg-open", """" & target & """") With {.UseShellExecute = False})
+        Else
+            Process.Start(target)
+        End If
+    End Sub
+
+    ''' <summary>
     ''' The photo organiser's trial and key check, in the way of Applist.check_key_icr. The trial
     ''' starts at the earliest of the folder's creation time and the last-write times of the files
     ''' directly in it; the imported photos below it keep their old dates and do not count. After

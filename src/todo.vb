@@ -265,7 +265,7 @@ Public Class todo
         Next
         sw.Close()
         ' Opens the text file with whatever program the shell associates with .txt.
-        System.Diagnostics.Process.Start(dts.maindirprint & "Print_Reminder.txt")
+        subs.start_file(dts.maindirprint & "Print_Reminder.txt")
     End Sub
     ''' <summary>
     ''' Sets valid_key_todo from a stored key file or, if there is none, from a key the user types

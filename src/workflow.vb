@@ -267,7 +267,7 @@ Public Class workflow
         Next
         objWriter2.Close()
         ' Opens the report with whatever program is associated with .txt files.
-        System.Diagnostics.Process.Start(FILE_NAME)
+        subs.start_file(FILE_NAME)
     End Sub
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         Dim FILE_NAME As String = dts.maindirprint & "Print_Workflow_Details.txt"
@@ -342,7 +342,7 @@ Public Class workflow
         Next
         objWriter2.Close()
 
-        System.Diagnostics.Process.Start(FILE_NAME)
+        subs.start_file(FILE_NAME)
     End Sub
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         ' The main list is refreshed before closing so it reflects any moved or renamed records.

@@ -318,7 +318,7 @@ Public Class workflow_stages
         Next
         objWriter.Close()
 
-        System.Diagnostics.Process.Start(dts.maindirprint + "Print_Workflow_Details.txt")
+        subs.start_file(dts.maindirprint + "Print_Workflow_Details.txt")
 
 
     End Sub
@@ -408,7 +408,7 @@ Public Class workflow_stages
         Next
         objWriter.Close()
 
-        System.Diagnostics.Process.Start(dts.maindirprint + "Print_all_Details.txt")
+        subs.start_file(dts.maindirprint + "Print_all_Details.txt")
 
 
     End Sub
@@ -509,7 +509,7 @@ Public Class workflow_stages
         Next
         objWriter.Close()
 
-        System.Diagnostics.Process.Start(dts.maindirprint + "Print_Reminder.txt")
+        subs.start_file(dts.maindirprint + "Print_Reminder.txt")
 
     End Sub
 
@@ -577,11 +577,11 @@ Public Class workflow_stages
 
         objWriter.Close()
 
-        System.Diagnostics.Process.Start(dts.maindirprint + "Print_completed.txt")
+        subs.start_file(dts.maindirprint + "Print_completed.txt")
 
     End Sub
     Private Sub LinkLabel7_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel7.LinkClicked
-        System.Diagnostics.Process.Start("http://www.GardeDex.example?src=downloadapp&app_id=" & dts1.online_app_id & "#online")
+        subs.start_file("http://www.GardeDex.example?src=downloadapp&app_id=" & dts1.online_app_id & "#online")
     End Sub
 
 End Class

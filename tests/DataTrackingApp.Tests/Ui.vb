@@ -10,6 +10,7 @@ Friend Module Ui
     Private ReadOnly steps As New Queue(Of Action(Of Form))
     Private ReadOnly handled As New HashSet(Of Form)
     Private failure As Exception
+    Private last_answer As Date
     Private ReadOnly opened_log As String = Path.Combine(Path.GetTempPath(), "dta-tests-bin", "opened.log")
 
     ''' <summary>Fresh scratch folder as the current folder, fresh default forms, empty logs.</summary>
@@ -72,13 +73,24 @@ Friend Module Ui
             t.Stop()
             t.Dispose()
         End Try
-        If failure IsNot Nothing Then Throw New Exception(failure.Message & " | dialogs: " & String.Join(" / ", Shown), failure)
-        Assert.True(steps.Count = 0, steps.Count & " expected dialog(s) did not open; dialogs: " & String.Join(" / ", Shown))
+        Dim recent As String = String.Join(" / ", Shown.Skip(Math.Max(0, Shown.Count - 3)).Select(Function(d) Left(d, 160)))
+        If failure IsNot Nothing Then Throw New Exception(failure.Message & " | last dialogs: " & recent, failure)
+        Assert.True(steps.Count = 0, steps.Count & " expected dialog(s) did not open; last dialogs: " & recent)
     End Sub
 
     Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
         Dim top As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
-        If top Is Nothing OrElse handled.Contains(top) Then Return
+        If top Is Nothing Then Return
+        If handled.Contains(top) Then
+            ' An answer that left its dialog open for long has failed; close it so the job ends.
+            If (Now - last_answer).TotalSeconds > 20 Then
+                If failure Is Nothing Then failure = New Exception("Dialog left open: " & Describe(top))
+                last_answer = Now
+                top.Close()
+            End If
+            Return
+        End If
+        last_answer = Now
         handled.Add(top)
         Shown.Add(Describe(top))
         If steps.Count = 0 Then
@@ -149,14 +161,91 @@ Friend Module Ui
                End Sub
     End Function
 
-    ''' <summary>Raises a link label's or menu item's click, as a user's click does.</summary>
+    ''' <summary>Answers an open-file dialog with this file.</summary>
+    Public Function Pick_file(ByVal file As String) As Action(Of Form)
+        Return Sub(f)
+                   All(f).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                   Click("Open")(f)
+               End Sub
+    End Function
+
+    ''' <summary>Raises a link label's or menu item's click, or a list's item activation (double
+    ''' click or Enter), as a user does.</summary>
     Public Sub Activate(ByVal target As Object)
         If TypeOf target Is LinkLabel Then
             Dim link As LinkLabel = CType(target, LinkLabel)
             Dim raise As Reflection.MethodInfo = GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
             raise.Invoke(link, New Object() {New LinkLabelLinkClickedEventArgs(link.Links(0))})
+        ElseIf TypeOf target Is ListView Then
+            GetType(ListView).GetMethod("OnItemActivate", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, New Object() {EventArgs.Empty})
         Else
             CType(target, ToolStripItem).PerformClick()
         End If
     End Sub
+
+    ' --- the program's ways in ---
+
+    ''' <summary>The main window started in a fresh folder: the splash and the welcome screen of the
+    ''' first start are answered.</summary>
+    Public Function Start_fresh() As Data_Tracking_App.Applist
+        Return Start_main(Click("Continue to Apps"), Click("Continue"))
+    End Function
+
+    ''' <summary>Opens Personal Address History from the main window (its notice answered), then
+    ''' the records form from the stage button "010-Current Address". The job runs there before
+    ''' the form is closed; the job's own dialogs take the answers.</summary>
+    Public Sub In_records_form(ByVal main As Data_Tracking_App.Applist, ByVal job As Action(Of Data_Tracking_App.dts1), ByVal ParamArray answers() As Action(Of Form))
+        Dim all_answers As New List(Of Action(Of Form)) From {
+            Sub(f)
+                job(CType(f, Data_Tracking_App.dts1))
+                f.Close()
+            End Sub}
+        all_answers.AddRange(answers)
+        In_tracker(main, main.Button16, Sub(f)
+                                            Stage_button(f, "010-Current Address").PerformClick()
+                                            f.Close()
+                                        End Sub, all_answers.ToArray())
+    End Sub
+
+    ''' <summary>Clicks a tracker's button on the main window: its notice (if one is still shown)
+    ''' is ticked off, the stages screen goes to on_stages, then the other answers follow.</summary>
+    Public Sub In_tracker(ByVal main As Data_Tracking_App.Applist, ByVal button As Button, ByVal on_stages As Action(Of Form), ByVal ParamArray answers() As Action(Of Form))
+        Dim all_answers As New List(Of Action(Of Form))
+        If Not (File.Exists(main.dirv3 & "settings/enc_disp_off.txt") And File.Exists(main.dirv3 & "settings/file_disp_off.txt")) Then
+            all_answers.Add(Tick_and("OK"))
+        End If
+        all_answers.Add(on_stages)
+        all_answers.AddRange(answers)
+        Run(Sub() button.PerformClick(), all_answers.ToArray())
+    End Sub
+
+    Public Function Stage_button(ByVal stages As Form, ByVal stage As String) As Button
+        Return All(stages).OfType(Of Button)().First(Function(b) b.Name = stage)
+    End Function
+
+    ''' <summary>The record form's field boxes, in order.</summary>
+    Public Function Fields(ByVal d As Data_Tracking_App.dts1) As List(Of TextBox)
+        Return d.Panel1.Controls(0).Controls.OfType(Of TextBox)().ToList()
+    End Function
+
+    ''' <summary>Fills the record form's first fields with these values.</summary>
+    Public Sub Fill(ByVal d As Data_Tracking_App.dts1, ByVal ParamArray values() As String)
+        For i As Integer = 0 To values.Length - 1
+            Fields(d)(i).Text = values(i)
+        Next
+    End Sub
 End Module
+
+''' <summary>Each test starts in its own scratch folder with fresh forms.</summary>
+Public MustInherit Class Scratch_test
+    Implements IDisposable
+
+    Protected Const dir As String = "C:/EvraNo Data Tracking Apps/"
+    Protected Const dirv3 As String = dir & "EvraNo Data Tracking Apps v3/"
+    Protected Const print As String = dirv3 & "print/"
+    Protected ReadOnly scratch As String = Ui.NewScratch()
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ui.Reset_forms()
+    End Sub
+End Class
