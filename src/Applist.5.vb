@@ -129,6 +129,7 @@ Partial Public Class Applist
     Private Sub UnlockAllAppsSubscriptionToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles UnlockAllAppsSubscriptionToolStripMenuItem.Click
         Dim key_number As String = InputBox("Please enter subscription code for this month as obtained from GardeDex.example")
         If key_number > "" Then
+            subs.cd(dirv3 & "key_number/")
             Dim key_dir As String = IO.Path.GetFullPath(dirv3 & "key_number/").TrimEnd(IO.Path.DirectorySeparatorChar, IO.Path.AltDirectorySeparatorChar)
             Dim key_file As String = IO.Path.GetFullPath(dirv3 & "key_number/" & key_number & ".txt")
             If Not String.Equals(IO.Path.GetDirectoryName(key_file), key_dir, StringComparison.OrdinalIgnoreCase) Then
