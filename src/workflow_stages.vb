@@ -207,7 +207,7 @@ Public Class workflow_stages
         ' A stage can be deleted only when it has no data records and no to-dos. Completed items
         ' in done\ are not checked and keep the old stage name.
         If diar2.Count = 0 Then
-            If System.IO.Directory.GetFiles(dts1.subdirkey + "todo\", sender.name & "_tg_" & "*.*").Length = 0 Then
+            If System.IO.Directory.GetFiles(dts1.subdirkey + "todo/", sender.name & "_tg_" & "*.*").Length = 0 Then
                 If MsgBox("Delete Stage? Ok to delete.", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
                     File.Delete(dts1.subdirkey + "stages/" & sender.name & ".xml")
                     list_stages()
@@ -228,7 +228,7 @@ Public Class workflow_stages
         If s > "" And s <> sender.name Then
             ' The stage file is renamed first. If the new name already exists, RenameFile throws
             ' here, before any data file is moved.
-            My.Computer.FileSystem.RenameFile(dts1.subdirkey + "stages\" & sender.name & ".xml", s + ".xml")
+            My.Computer.FileSystem.RenameFile(dts1.subdirkey + "stages/" & sender.name & ".xml", s + ".xml")
             Dim di1 As New IO.DirectoryInfo(dts1.subdir)
             Dim diar1 As IO.FileInfo() = di1.GetFiles(sender.name & "_tg_" & "*.*")
             If diar1.Count > 0 Then
@@ -239,7 +239,7 @@ Public Class workflow_stages
                 Next
 
             End If
-            Dim di11 As New IO.DirectoryInfo(dts1.subdir + "enc\")
+            Dim di11 As New IO.DirectoryInfo(dts1.subdir + "enc/")
             Dim diar11 As IO.FileInfo() = di11.GetFiles(sender.name & "_tg_" & "*.*")
             If diar11.Count > 0 Then
                 For Each dra1 As FileInfo In diar11
@@ -248,7 +248,7 @@ Public Class workflow_stages
 
             End If
 
-            Dim di111 As New IO.DirectoryInfo(dts1.subdirkey + "todo\")
+            Dim di111 As New IO.DirectoryInfo(dts1.subdirkey + "todo/")
             Dim diar111 As IO.FileInfo() = di111.GetFiles(sender.name & "_tg_" & "*.*")
             If diar111.Count > 0 Then
                 For Each dra1 As FileInfo In diar111
@@ -257,8 +257,8 @@ Public Class workflow_stages
 
             End If
 
-            subs.cd(dts1.subdirkey + "done\")
-            Dim di2 As New IO.DirectoryInfo(dts1.subdirkey + "done\")
+            subs.cd(dts1.subdirkey + "done/")
+            Dim di2 As New IO.DirectoryInfo(dts1.subdirkey + "done/")
             Dim diar2 As IO.FileInfo() = di2.GetFiles(sender.name & "_tg_" & "*.*")
             If diar2.Count > 0 Then
                 For Each dra1 As FileInfo In diar2
@@ -334,7 +334,7 @@ Public Class workflow_stages
             Else
                 ' The attachment is stored as "<stage>_tg_ <original name>", with a space after
                 ' the tag, so it prints with a leading space.
-                s = s + " " + Openfile1.FileName.Substring(Openfile1.FileName.LastIndexOf("\") + 1)
+                s = s + " " + IO.Path.GetFileName(Openfile1.FileName)
                 ' An existing attachment with the same name is never overwritten.
                 If Not IO.File.Exists(s) Then
                     System.IO.File.Copy(Openfile1.FileName, s)

@@ -92,6 +92,8 @@ Friend Module Ui
         End If
         last_answer = Now
         handled.Add(top)
+        ' A default form shown again later is a new dialog.
+        AddHandler top.VisibleChanged, Sub() If Not top.Visible Then handled.Remove(top)
         Shown.Add(Describe(top))
         If steps.Count = 0 Then
             If failure Is Nothing Then failure = New Exception("Unexpected dialog: " & Describe(top))
