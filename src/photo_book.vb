@@ -73,7 +73,7 @@ Public Class photo_book
             ' Save_captions uses it as the caption file name.
             t1.Name = files1(i).Name.Substring(0, files1(i).Name.IndexOf(files1(i).Extension))
             caption = ""
-            caption = read_file(files1(i).DirectoryName & "\captions\" & files1(i).Name.Substring(0, files1(i).Name.IndexOf(files1(i).Extension)) & ".txt", 0)
+            caption = read_file(files1(i).DirectoryName & "/captions/" & files1(i).Name.Substring(0, files1(i).Name.IndexOf(files1(i).Extension)) & ".txt", 0)
             t1.Text = caption
             t1.Font = New System.Drawing.Font("Arial", 14.0!, System.Drawing.FontStyle.Regular)
 
@@ -110,11 +110,11 @@ Public Class photo_book
 
                 ' A caption is written if it has text or a file already exists, so clearing a
                 ' caption blanks its file. FileMode.Create truncates the file first.
-                If (aControl.Text > "" Or File.Exists(Applist.book_for_folder & "\captions\" & aControl.Name & ".txt")) Then
-                    If (Not Directory.Exists(Applist.book_for_folder & "\captions\")) Then
-                        Directory.CreateDirectory(Applist.book_for_folder & "\captions\")
+                If (aControl.Text > "" Or File.Exists(Applist.book_for_folder & "/captions/" & aControl.Name & ".txt")) Then
+                    If (Not Directory.Exists(Applist.book_for_folder & "/captions/")) Then
+                        Directory.CreateDirectory(Applist.book_for_folder & "/captions/")
                     End If
-                    Dim newfile As New System.IO.FileStream(Applist.book_for_folder & "\captions\" & aControl.Name & ".txt", System.IO.FileMode.Create, System.IO.FileAccess.Write)
+                    Dim newfile As New System.IO.FileStream(Applist.book_for_folder & "/captions/" & aControl.Name & ".txt", System.IO.FileMode.Create, System.IO.FileAccess.Write)
                     Dim i As New System.IO.StreamWriter(newfile)
                     i.WriteLine(aControl.Text)
                     i.Close()
@@ -158,13 +158,13 @@ Public Class photo_book
             caption = ""
             ' Passing 1 joins caption lines with <br>, while the form passes 0 to join them with
             ' new lines.
-            caption = read_file(files1(j).DirectoryName & "\captions\" & files1(j).Name.Substring(0, files1(j).Name.IndexOf(files1(j).Extension)) & ".txt", 1)
+            caption = read_file(files1(j).DirectoryName & "/captions/" & files1(j).Name.Substring(0, files1(j).Name.IndexOf(files1(j).Extension)) & ".txt", 1)
 
             i1.WriteLine("<td valign=top width=" & img_size & "> <img src=""file:///" & files1(j).FullName & """ width=" & img_size & " ><br>" & caption & "</td>")
 
             If (j < files1.Count - 1) Then
                 caption = ""
-                caption = read_file(files1(j + 1).DirectoryName & "\captions\" & files1(j + 1).Name.Substring(0, files1(j + 1).Name.IndexOf(files1(j + 1).Extension)) & ".txt", 1)
+                caption = read_file(files1(j + 1).DirectoryName & "/captions/" & files1(j + 1).Name.Substring(0, files1(j + 1).Name.IndexOf(files1(j + 1).Extension)) & ".txt", 1)
 
                 i1.WriteLine("<td valign=top width=" & img_size & "><img src=""file:///" & files1(j + 1).FullName & """ width=" & img_size & " ><br>" & caption & "</td>")
             End If

@@ -4,7 +4,7 @@ Public Class photo_folder
 
     ''' <summary>
     ''' Paths are built by plain concatenation with folder names, so this value must end with a
-    ''' backslash.
+    ''' slash.
     ''' </summary>
     Dim dir1 As String = Applist.photo_data_dir
     Public Dire() As System.IO.DirectoryInfo
@@ -56,14 +56,14 @@ Public Class photo_folder
                 fyear = FInfo(i).LastWriteTime.Year
                 ' The year folder is made for every file, not only photos, so a folder holding
                 ' only other files still gets empty year folders.
-                If Not System.IO.Directory.Exists(dir1 & dir_name & "\" & fyear) Then
-                    System.IO.Directory.CreateDirectory(dir1 & dir_name & "\" & fyear)
+                If Not System.IO.Directory.Exists(dir1 & dir_name & "/" & fyear) Then
+                    System.IO.Directory.CreateDirectory(dir1 & dir_name & "/" & fyear)
                 End If
 
                 ' A file whose name already exists in that year folder is skipped, so two source
                 ' folders with the same name and a shared file name keep only the first copy.
-                If Not System.IO.File.Exists(dir1 & dir_name & "\" & fyear & "\" & FInfo(i).Name) And (FInfo(i).Extension.ToUpper = ".JPG" Or FInfo(i).Extension.ToUpper = ".PNG" Or FInfo(i).Extension.ToUpper = ".GIF") Then
-                    System.IO.File.Copy(FInfo(i).FullName, dir1 & dir_name & "\" & fyear & "\" & FInfo(i).Name, True)
+                If Not System.IO.File.Exists(dir1 & dir_name & "/" & fyear & "/" & FInfo(i).Name) And (FInfo(i).Extension.ToUpper = ".JPG" Or FInfo(i).Extension.ToUpper = ".PNG" Or FInfo(i).Extension.ToUpper = ".GIF") Then
+                    System.IO.File.Copy(FInfo(i).FullName, dir1 & dir_name & "/" & fyear & "/" & FInfo(i).Name, True)
 
                 End If
             Next
@@ -80,12 +80,12 @@ Public Class photo_folder
         If FInfo.Count > 0 Then
             For i = 0 To FInfo.Count - 1
                 fyear = FInfo(i).LastWriteTime.Year
-                If Not System.IO.Directory.Exists(dir1 & dir_name & "\" & fyear) Then
-                    System.IO.Directory.CreateDirectory(dir1 & dir_name & "\" & fyear)
+                If Not System.IO.Directory.Exists(dir1 & dir_name & "/" & fyear) Then
+                    System.IO.Directory.CreateDirectory(dir1 & dir_name & "/" & fyear)
                 End If
 
-                If Not System.IO.File.Exists(dir1 & dir_name & "\" & fyear & "\" & FInfo(i).Name) And (FInfo(i).Extension.ToUpper = ".JPG" Or FInfo(i).Extension.ToUpper = ".PNG" Or FInfo(i).Extension.ToUpper = ".GIF") Then
-                    System.IO.File.Copy(FInfo(i).FullName, dir1 & dir_name & "\" & fyear & "\" & FInfo(i).Name, True)
+                If Not System.IO.File.Exists(dir1 & dir_name & "/" & fyear & "/" & FInfo(i).Name) And (FInfo(i).Extension.ToUpper = ".JPG" Or FInfo(i).Extension.ToUpper = ".PNG" Or FInfo(i).Extension.ToUpper = ".GIF") Then
+                    System.IO.File.Copy(FInfo(i).FullName, dir1 & dir_name & "/" & fyear & "/" & FInfo(i).Name, True)
 
                 End If
             Next
@@ -109,20 +109,20 @@ Public Class photo_folder
 
         If Not System.IO.Directory.Exists(dir1 & new_tag) Then
             System.IO.Directory.CreateDirectory(dir1 & new_tag)
-            If Not System.IO.Directory.Exists(dir1 & new_tag & "\1") Then
-                System.IO.Directory.CreateDirectory(dir1 & new_tag & "\1")
+            If Not System.IO.Directory.Exists(dir1 & new_tag & "/1") Then
+                System.IO.Directory.CreateDirectory(dir1 & new_tag & "/1")
             End If
-            If Not System.IO.Directory.Exists(dir1 & new_tag & "\2") Then
-                System.IO.Directory.CreateDirectory(dir1 & new_tag & "\2")
+            If Not System.IO.Directory.Exists(dir1 & new_tag & "/2") Then
+                System.IO.Directory.CreateDirectory(dir1 & new_tag & "/2")
             End If
-            If Not System.IO.Directory.Exists(dir1 & new_tag & "\3") Then
-                System.IO.Directory.CreateDirectory(dir1 & new_tag & "\3")
+            If Not System.IO.Directory.Exists(dir1 & new_tag & "/3") Then
+                System.IO.Directory.CreateDirectory(dir1 & new_tag & "/3")
             End If
-            If Not System.IO.Directory.Exists(dir1 & new_tag & "\4") Then
-                System.IO.Directory.CreateDirectory(dir1 & new_tag & "\4")
+            If Not System.IO.Directory.Exists(dir1 & new_tag & "/4") Then
+                System.IO.Directory.CreateDirectory(dir1 & new_tag & "/4")
             End If
-            If Not System.IO.Directory.Exists(dir1 & new_tag & "\5") Then
-                System.IO.Directory.CreateDirectory(dir1 & new_tag & "\5")
+            If Not System.IO.Directory.Exists(dir1 & new_tag & "/5") Then
+                System.IO.Directory.CreateDirectory(dir1 & new_tag & "/5")
             End If
         End If
 

@@ -38,7 +38,7 @@ Public Class photo_rate
         Me.ComboBox1.SelectedIndex = int
         Me.ComboBox2.SelectedIndex = 1
         Dim sCaption As String = ""
-        sCaption = read_file(Applist.book_for_folder & "\captions\" & files21(0).Name.Substring(0, files21(0).Name.IndexOf(files21(0).Extension)) & ".txt", 0)
+        sCaption = read_file(Applist.book_for_folder & "/captions/" & files21(0).Name.Substring(0, files21(0).Name.IndexOf(files21(0).Extension)) & ".txt", 0)
         Me.TextBox1.Text = sCaption
     End Sub
 
@@ -60,7 +60,7 @@ Public Class photo_rate
     Dim dInfo99 As DirectoryInfo
     Dim files99() As FileInfo
     Private Sub slideshow(ByVal rating, ByVal seconds)
-        dInfo99 = New DirectoryInfo(dir1 & rating & "\")
+        dInfo99 = New DirectoryInfo(dir1 & rating & "/")
         files99 = dInfo99.GetFiles("*.jpg", SearchOption.AllDirectories)
 
         For Each file As FileInfo In files99
@@ -77,11 +77,11 @@ Public Class photo_rate
     End Sub
 
     Private Sub Save_caption()
-        If Me.TextBox1.Text > "" Or IO.File.Exists(Applist.book_for_folder & "\captions\" & files21(int).Name.Substring(0, files21(int).Name.Length - 4) & ".txt") Then
-            If System.IO.Directory.Exists(Applist.book_for_folder & "\captions\") = False Then
-                System.IO.Directory.CreateDirectory(Applist.book_for_folder & "\captions\")
+        If Me.TextBox1.Text > "" Or IO.File.Exists(Applist.book_for_folder & "/captions/" & files21(int).Name.Substring(0, files21(int).Name.Length - 4) & ".txt") Then
+            If System.IO.Directory.Exists(Applist.book_for_folder & "/captions/") = False Then
+                System.IO.Directory.CreateDirectory(Applist.book_for_folder & "/captions/")
             End If
-            Dim fs As FileStream = New FileStream(Applist.book_for_folder & "\captions\" & files21(int).Name.Substring(0, files21(int).Name.Length - 4) & ".txt", FileMode.Create, FileAccess.Write)
+            Dim fs As FileStream = New FileStream(Applist.book_for_folder & "/captions/" & files21(int).Name.Substring(0, files21(int).Name.Length - 4) & ".txt", FileMode.Create, FileAccess.Write)
             Dim sw As New StreamWriter(fs)
             sw.WriteLine(Me.TextBox1.Text)
             sw.Close()
@@ -115,7 +115,7 @@ Public Class photo_rate
             Dim sCaption As String = ""
 
 
-            sCaption = read_file(files21(int).DirectoryName & "\captions\" & files21(int).Name.Substring(0, files21(int).Name.IndexOf(files21(int).Extension)) & ".txt", 0)
+            sCaption = read_file(files21(int).DirectoryName & "/captions/" & files21(int).Name.Substring(0, files21(int).Name.IndexOf(files21(int).Extension)) & ".txt", 0)
 
             Me.TextBox1.Text = sCaption
 
@@ -216,20 +216,20 @@ Public Class photo_rate
 
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
 
-        subs.cd(dir1 & Me.ComboBox3.SelectedItem.ToString & "\" & Applist.sel_yr)
+        subs.cd(dir1 & Me.ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr)
 
-        If Not File.Exists(dir1 & ComboBox3.SelectedItem.ToString & "\" & Applist.sel_yr & "\" & files21(int).Name) Then
+        If Not File.Exists(dir1 & ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr & "/" & files21(int).Name) Then
 
-            File.Move(files21(int).FullName, dir1 & ComboBox3.SelectedItem.ToString & "\" & Applist.sel_yr & "\" & files21(int).Name)
+            File.Move(files21(int).FullName, dir1 & ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr & "/" & files21(int).Name)
 
             End If
 
-        If Not System.IO.Directory.Exists(dir1 & ComboBox3.SelectedItem.ToString & "\" & Applist.sel_yr & "\" & "captions\") Then
-            System.IO.Directory.CreateDirectory(dir1 & ComboBox3.SelectedItem.ToString & "\" & Applist.sel_yr & "\" & "captions\")
+        If Not System.IO.Directory.Exists(dir1 & ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr & "/" & "captions/") Then
+            System.IO.Directory.CreateDirectory(dir1 & ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr & "/" & "captions/")
         End If
 
-        If File.Exists(Applist.book_for_folder & "\captions\" & files21(int).Name.Substring(0, files21(int).Name.Length - 4) & ".txt") Then
-            File.Move(Applist.book_for_folder & "\captions\" & files21(int).Name.Substring(0, files21(int).Name.Length - 4) & ".txt", dir1 & ComboBox3.SelectedItem.ToString & "\" & Applist.sel_yr & "\captions\" & files21(int).Name.Substring(0, files21(int).Name.Length - 4) & ".txt")
+        If File.Exists(Applist.book_for_folder & "/captions/" & files21(int).Name.Substring(0, files21(int).Name.Length - 4) & ".txt") Then
+            File.Move(Applist.book_for_folder & "/captions/" & files21(int).Name.Substring(0, files21(int).Name.Length - 4) & ".txt", dir1 & ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr & "/captions/" & files21(int).Name.Substring(0, files21(int).Name.Length - 4) & ".txt")
         End If
 
         load_next_photo()
@@ -237,22 +237,22 @@ Public Class photo_rate
     End Sub
 
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
-        subs.cd(dir1 & Me.ComboBox3.SelectedItem.ToString & "\" & Applist.sel_yr)
-        If Not File.Exists(dir1 & ComboBox3.SelectedItem.ToString & "\" & Applist.sel_yr & "\" & files21(int).Name) Then
+        subs.cd(dir1 & Me.ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr)
+        If Not File.Exists(dir1 & ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr & "/" & files21(int).Name) Then
 
-            File.Copy(files21(int).FullName, dir1 & ComboBox3.SelectedItem.ToString & "\" & Applist.sel_yr & "\" & files21(int).Name, True)
+            File.Copy(files21(int).FullName, dir1 & ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr & "/" & files21(int).Name, True)
 
         End If
 
-        If Not System.IO.Directory.Exists(dir1 & ComboBox3.SelectedItem.ToString & "\" & Applist.sel_yr & "\" & "captions\") Then
-            System.IO.Directory.CreateDirectory(dir1 & ComboBox3.SelectedItem.ToString & "\" & Applist.sel_yr & "\" & "captions\")
+        If Not System.IO.Directory.Exists(dir1 & ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr & "/" & "captions/") Then
+            System.IO.Directory.CreateDirectory(dir1 & ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr & "/" & "captions/")
         End If
 
-        If File.Exists(Applist.book_for_folder & "\captions\" & files21(int).Name.Substring(0, files21(int).Name.Length - 4) & ".txt") Then
+        If File.Exists(Applist.book_for_folder & "/captions/" & files21(int).Name.Substring(0, files21(int).Name.Length - 4) & ".txt") Then
 
-            If Not File.Exists(dir1 & ComboBox3.SelectedItem.ToString & "\" & Applist.sel_yr & "\" & "captions\" & files21(int).Name.Substring(0, files21(int).Name.Length - 4) & ".txt") Then
+            If Not File.Exists(dir1 & ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr & "/" & "captions/" & files21(int).Name.Substring(0, files21(int).Name.Length - 4) & ".txt") Then
 
-                File.Copy(Applist.book_for_folder & "\captions\" & files21(int).Name.Substring(0, files21(int).Name.Length - 4) & ".txt", dir1 & ComboBox3.SelectedItem.ToString & "\" & Applist.sel_yr & "\" & "captions\" & files21(int).Name.Substring(0, files21(int).Name.Length - 4) & ".txt")
+                File.Copy(Applist.book_for_folder & "/captions/" & files21(int).Name.Substring(0, files21(int).Name.Length - 4) & ".txt", dir1 & ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr & "/" & "captions/" & files21(int).Name.Substring(0, files21(int).Name.Length - 4) & ".txt")
 
             End If
         End If
@@ -286,7 +286,7 @@ Public Class photo_rate
                     sw.Write("<tr>")
                     Dim sCaption As String = ""
 
-                    sCaption = read_file(files(i).DirectoryName & "\captions\" & files(i).Name.Substring(0, files(i).Name.IndexOf(files(i).Extension)) & ".txt", 1)
+                    sCaption = read_file(files(i).DirectoryName & "/captions/" & files(i).Name.Substring(0, files(i).Name.IndexOf(files(i).Extension)) & ".txt", 1)
 
                     Dim ii As Image = Bitmap.FromFile(files(i).FullName)
                     If ii.Width < ii.Height Then 'DO NOT EDIT WIDTH HEIGHT LOGIC BELOW
@@ -303,7 +303,7 @@ Public Class photo_rate
                     If (i < files.Count - 1) Then
                         sCaption = ""
 
-                        sCaption = read_file(files(i + 1).DirectoryName & "\captions\" & files(i + 1).Name.Substring(0, files(i + 1).Name.IndexOf(files(i + 1).Extension)) & ".txt", 1)
+                        sCaption = read_file(files(i + 1).DirectoryName & "/captions/" & files(i + 1).Name.Substring(0, files(i + 1).Name.IndexOf(files(i + 1).Extension)) & ".txt", 1)
 
                         Dim ii2 As Image = Bitmap.FromFile(files(i + 1).FullName)
                         If ii2.Width < ii2.Height Then

@@ -64,8 +64,8 @@ Public Class photo_tags
         If ListBox1.SelectedItems.Count > 1 Then
             For i = 1 To ListBox1.SelectedItems.Count - 1
                 For ii = Today.Year To Today.Year - 19 Step -1
-                    If IO.Directory.Exists(Applist.photo_data_dir & ListBox1.SelectedItems(i) & "\" & ii) Then
-                        My.Computer.FileSystem.MoveDirectory(Applist.photo_data_dir & ListBox1.SelectedItems(i) & "\" & ii, Applist.photo_data_dir & ListBox1.SelectedItems(0) & "\" & ii)
+                    If IO.Directory.Exists(Applist.photo_data_dir & ListBox1.SelectedItems(i) & "/" & ii) Then
+                        My.Computer.FileSystem.MoveDirectory(Applist.photo_data_dir & ListBox1.SelectedItems(i) & "/" & ii, Applist.photo_data_dir & ListBox1.SelectedItems(0) & "/" & ii)
                     End If
                 Next
                 IO.Directory.Delete(Applist.photo_data_dir & ListBox1.SelectedItems(i), True)

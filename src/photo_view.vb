@@ -4,14 +4,14 @@ Public Class photo_view
     Private Sub photo_view_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
         ' Removes the temp_exclude folder and everything in it once this screen closes.
-        If Directory.Exists(Applist.photo_dir & "temp_exclude\") Then
-            Directory.Delete(Applist.photo_dir & "temp_exclude\", True)
+        If Directory.Exists(Applist.photo_dir & "temp_exclude/") Then
+            Directory.Delete(Applist.photo_dir & "temp_exclude/", True)
         End If
     End Sub
     Public Sub photo_view_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Button1.Select()
 
-        subs.cd(Applist.photo_data_dir & "Recycle Bin")
+        subs.cd(Applist.photo_data_dir & "000-Recycle Bin")
 
         Dim folder_names As New IO.DirectoryInfo(dir1)
         Dim diar1 As IO.DirectoryInfo() = folder_names.GetDirectories("*", IO.SearchOption.TopDirectoryOnly)
@@ -49,8 +49,8 @@ Public Class photo_view
             ' current year and column 3 is two years back.
             For k = Today.Year To Today.Year - 19 Step -1
                 ' Year folders sit directly under each book folder and are named by the bare year.
-                ' dir1 is joined without a separator, so it must end with a backslash.
-                If Directory.Exists(dir1 & diar1(j).Name & "\" & k) = True Then
+                ' dir1 is joined without a separator, so it must end with a slash.
+                If Directory.Exists(dir1 & diar1(j).Name & "/" & k) = True Then
                     create_link(diar1(j).Name, k, j + 1, col_num)
                 End If
                 col_num = col_num + 1
@@ -83,10 +83,10 @@ Public Class photo_view
 
         Dim flink As New LinkLabel
         flink.ForeColor = Color.DarkMagenta
-        AddHandler flink.LinkClicked, AddressOf flink_LinkClicked
-        flink.Links(0).LinkData = dir1 & tag_name & "\" & yr
+        AddHandler flink.LinkClicked, AddressOf flink2_LinkClicked
+        flink.Links(0).LinkData = dir1 & tag_name & "/" & yr
 
-        Dim di As New IO.DirectoryInfo(dir1 & tag_name & "\" & yr)
+        Dim di As New IO.DirectoryInfo(dir1 & tag_name & "/" & yr)
         Dim diar1 As IO.FileInfo() = di.GetFiles("*.*")
 
         flink.Font = New Drawing.Font("Arial", 12, FontStyle.Regular)
@@ -110,11 +110,11 @@ Public Class photo_view
 
         Dim test As LinkLabel.Link = e.Link
         Applist.book_for_folder = test.LinkData
-        Applist.sel_yr = Applist.book_for_folder.Substring(Applist.book_for_folder.LastIndexOf("\") + 1)
-        ' The path is split as dir1, tag, backslash, year. For dir1 & "Family\2019", sel_yr is
-        ' "2019" and sel_tag is "Family". A tag that itself holds a backslash would put part of it
+        Applist.sel_yr = Applist.book_for_folder.Substring(Applist.book_for_folder.LastIndexOf("/") + 1)
+        ' The path is split as dir1, tag, slash, year. For dir1 & "Family/2019", sel_yr is
+        ' "2019" and sel_tag is "Family". A tag that itself holds a slash would put part of it
         ' into the year.
-        Applist.sel_tag = Applist.book_for_folder.Substring(dir1.Length, Applist.book_for_folder.LastIndexOf("\") - dir1.Length)
+        Applist.sel_tag = Applist.book_for_folder.Substring(dir1.Length, Applist.book_for_folder.LastIndexOf("/") - dir1.Length)
         photo_rate.ShowDialog()
 
 
@@ -122,8 +122,8 @@ Public Class photo_view
     Private Sub flink2_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
         Dim test3 As LinkLabel.Link = e.Link
         Applist.book_for_folder = test3.LinkData
-        Applist.sel_yr = Applist.book_for_folder.Substring(Applist.book_for_folder.LastIndexOf("\") + 1)
-        Applist.sel_tag = Applist.book_for_folder.Substring(dir1.Length, Applist.book_for_folder.LastIndexOf("\") - dir1.Length)
+        Applist.sel_yr = Applist.book_for_folder.Substring(Applist.book_for_folder.LastIndexOf("/") + 1)
+        Applist.sel_tag = Applist.book_for_folder.Substring(dir1.Length, Applist.book_for_folder.LastIndexOf("/") - dir1.Length)
         photo_rate.ShowDialog()
         ' Reloads so the counts reflect whatever the dialog changed.
         photo_view_Load(sender, e)
@@ -143,7 +143,7 @@ Public Class photo_view
         Dim cb1 As New ComboBox
         cb1 = CType(ctrls(0), ComboBox)
         Applist.sel_yr = cb1.SelectedItem.ToString
-        Applist.book_for_folder = e.Link.LinkData & "\" & Applist.sel_yr
+        Applist.book_for_folder = e.Link.LinkData & "/" & Applist.sel_yr
 
         If Directory.Exists(Applist.book_for_folder) Then
             Dim di1 As New IO.DirectoryInfo(Applist.book_for_folder)
@@ -167,7 +167,7 @@ Public Class photo_view
 
                     ' The caption comes from a .txt file with the photo's base name in the
                     ' "captions" subfolder. A missing caption file gives an empty caption.
-                    txt = read_file(diar1(i).DirectoryName & "\captions\" & diar1(i).Name.Substring(0, diar1(i).Name.IndexOf(diar1(i).Extension)) & ".txt", 1)
+                    txt = read_file(diar1(i).DirectoryName & "/captions/" & diar1(i).Name.Substring(0, diar1(i).Name.IndexOf(diar1(i).Extension)) & ".txt", 1)
                     Dim ff As Image = ff.FromFile(diar1(i).FullName)
                     If ff.Width < ff.Height Then
                         ' Integer sizing keeps the longest side within 450 pixels. A 800x600 photo
@@ -183,7 +183,7 @@ Public Class photo_view
                     sw.WriteLine("<td valign=top width=450> <img src=""file:///" & diar1(i).FullName & """ width=" & start_width & """ height=" & height & " ><br>" & txt & "</td>")
                     If i < diar1.Count - 1 Then
                         txt = ""
-                        txt = read_file(diar1(i + 1).DirectoryName & "\captions\" & diar1(i + 1).Name.Substring(0, diar1(i + 1).Name.IndexOf(diar1(i + 1).Extension)) & ".txt", 1)
+                        txt = read_file(diar1(i + 1).DirectoryName & "/captions/" & diar1(i + 1).Name.Substring(0, diar1(i + 1).Name.IndexOf(diar1(i + 1).Extension)) & ".txt", 1)
                         Dim ff1 As Image = ff1.FromFile(diar1(i + 1).FullName)
                         If ff1.Width < ff1.Height Then
                             height = 450 * ff1.Width / ff1.Height
@@ -254,9 +254,9 @@ Public Class photo_view
 
             ' InStr is 1-based, so subtracting 1 gives the length of the name before the
             ' extension. That part becomes the caption above each 500-pixel image.
-            sw.WriteLine("<td valign=top> <br>" & diar1(i).Name.Substring(0, InStr(diar1(i).Name, diar1(i).Extension) - 1) & " <br> <img src=" & """" & "file:///" & e.Link.LinkData & "\" & diar1(i).Name & """ width=500 >" & "</td>")
+            sw.WriteLine("<td valign=top> <br>" & diar1(i).Name.Substring(0, InStr(diar1(i).Name, diar1(i).Extension) - 1) & " <br> <img src=" & """" & "file:///" & e.Link.LinkData & "/" & diar1(i).Name & """ width=500 >" & "</td>")
             If i < diar1.Count - 1 Then
-                sw.WriteLine("<td valign=top> <br>" & diar1(i + 1).Name.Substring(0, InStr(diar1(i + 1).Name, diar1(i + 1).Extension) - 1) & "<br> <img src=" & """" & "file:///" & e.Link.LinkData & "\" & diar1(i + 1).Name & """ width=500 >" & "</td>")
+                sw.WriteLine("<td valign=top> <br>" & diar1(i + 1).Name.Substring(0, InStr(diar1(i + 1).Name, diar1(i + 1).Extension) - 1) & "<br> <img src=" & """" & "file:///" & e.Link.LinkData & "/" & diar1(i + 1).Name & """ width=500 >" & "</td>")
             End If
 
             sw.Write("</tr>")
