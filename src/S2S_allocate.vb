@@ -336,10 +336,10 @@ Public Class S2s_allocate
                     File.Delete(foundFile)
                 Next
 
-                Dim dir_info_exp As New DirectoryInfo(S2S_main.data1_dir_base & last_month & "\spending\")
+                Dim dir_info_exp As New DirectoryInfo(S2S_main.data1_dir_base & last_month & "/spending/")
                 Dim file1 As FileInfo
                 For Each file1 In dir_info_exp.GetFiles("*.xml")
-                    File.Copy(S2S_main.data1_dir_base & last_month & "\spending\" & file1.Name, S2S_main.data1_dir_spending & file1.Name, True)
+                    File.Copy(S2S_main.data1_dir_base & last_month & "/spending/" & file1.Name, S2S_main.data1_dir_spending & file1.Name, True)
                 Next
 
                 ' delete all files in saving folder
@@ -347,7 +347,7 @@ Public Class S2s_allocate
                     File.Delete(foundFile)
                 Next
 
-                Dim dir_info_sav As New DirectoryInfo(S2S_main.data1_dir_base & last_month & "\saving\")
+                Dim dir_info_sav As New DirectoryInfo(S2S_main.data1_dir_base & last_month & "/saving/")
                 ' Saving lines keep only their descriptions and restart at 0, because the monthly
                 ' amounts feed the accumulated totals.
                 For Each file_sav As FileInfo In dir_info_sav.GetFiles("*.xml")

@@ -31,19 +31,19 @@ Public Class S2S_main
 
     ''' <summary>
     ''' Points the folders at the chosen month, making them when missing; new_month tells that
-    ''' they were just made. Choosing the month already shown changes nothing.
+    ''' the month has no budget lines yet. Choosing the month already shown changes nothing.
     ''' </summary>
     Private Sub set_month()
         If sel_month = ComboBox1.Text And sel_year = ComboBox2.Text Then Exit Sub
         sel_month = ComboBox1.Text
         sel_year = ComboBox2.Text
-        new_month = Not IO.Directory.Exists(data1_dir_base & sel_year & sel_month)
         data1_dir_spending = data1_dir_base & sel_year & sel_month & "/spending/"
         data1_dir_saving = data1_dir_base & sel_year & sel_month & "/saving/"
         data1_dir_saving_acc = data1_dir_base & "saving_acc/"
         subs.cd(data1_dir_spending)
         subs.cd(data1_dir_saving)
         subs.cd(data1_dir_saving_acc)
+        new_month = IO.Directory.GetFiles(data1_dir_spending).Length = 0 And IO.Directory.GetFiles(data1_dir_saving).Length = 0
         total_income = 0
         If IO.Directory.Exists(data1_dir_base & sel_year & sel_month & "/income/") Then
             For Each income_file As IO.FileInfo In New IO.DirectoryInfo(data1_dir_base & sel_year & sel_month & "/income/").GetFiles("Income___*.xml")

@@ -42,20 +42,20 @@ Public Class S2S_new_month2
                 ' If last month's folder is present, its files are copied. If not, the default
                 ' categories are created instead.
                 If Directory.Exists(S2S_main.data1_dir_base & lastmonth) Then
-                    Dim di As New IO.DirectoryInfo(S2S_main.data1_dir_base & lastmonth & "\spending\")
+                    Dim di As New IO.DirectoryInfo(S2S_main.data1_dir_base & lastmonth & "/spending/")
                     Dim aryFi As IO.FileInfo() = di.GetFiles("*.xml")
                     Dim fi As IO.FileInfo
 
                     For Each fi In aryFi
-                        File.Copy(S2S_main.data1_dir_base & lastmonth & "\spending\" & fi.Name, S2S_main.data1_dir_spending & fi.Name, True)
+                        File.Copy(S2S_main.data1_dir_base & lastmonth & "/spending/" & fi.Name, S2S_main.data1_dir_spending & fi.Name, True)
                     Next
 
-                    Dim di1 As New IO.DirectoryInfo(S2S_main.data1_dir_base & lastmonth & "\saving\")
+                    Dim di1 As New IO.DirectoryInfo(S2S_main.data1_dir_base & lastmonth & "/saving/")
                     Dim aryFi1 As IO.FileInfo() = di1.GetFiles("*.xml")
                     Dim fi1 As IO.FileInfo
 
                     For Each fi1 In aryFi1
-                        File.Copy(S2S_main.data1_dir_base & lastmonth & "\saving\" & fi1.Name, S2S_main.data1_dir_saving & fi1.Name, True)
+                        File.Copy(S2S_main.data1_dir_base & lastmonth & "/saving/" & fi1.Name, S2S_main.data1_dir_saving & fi1.Name, True)
 
                         '''''' Check if fi1 already exists in saving_acc
                         Dim tmpI As Integer
