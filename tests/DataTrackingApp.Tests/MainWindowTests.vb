@@ -248,7 +248,7 @@ Public Class MainWindowTests
         Ui.Activate(main.LinkLabel3)
         Ui.Activate(main.LinkLabel14)
         Ui.Activate(main.PurchaseAnyAppOnSaleToolStripMenuItem)
-        Assert.Equal({"http://www.GardeDex.example/default.aspx?app_id=1#online", "http://www.GardeDex.example/create_app.aspx",
-                      "http://www.EvraNo.example/paymentsale.aspx?src=app46"}, Ui.Opened())
+        Assert.Equal({"http://www.EvraNo.example/paymentsale.aspx?src=app46", "http://www.GardeDex.example/create_app.aspx",
+                      "http://www.GardeDex.example/default.aspx?app_id=1#online"}, Ui.Opened())
     End Sub
 End Class

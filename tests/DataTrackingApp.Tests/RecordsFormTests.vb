@@ -221,8 +221,8 @@ Public Class RecordsFormTests
                            close_as(GetType(Data_Tracking_App.workflow)), close_as(GetType(Data_Tracking_App.todo)),
                            close_as(GetType(Data_Tracking_App.AboutBox1)), close_as(GetType(Data_Tracking_App.maxlimit)),
                            Ui.Says("Help on Password Protection"), Ui.Says("Help Encrypting data"), Ui.Says("Help on Custom Apps"), Ui.Says("Help on Unlocking Apps"))
-        Assert.Equal({"http://www.vendor.example/register.aspx", "http://www.vendor.example",
-                      "http://www.vendor.example/products/help_main.aspx?id=Personal Address History Tracker"}, Ui.Opened())
+        Assert.Equal({"http://www.vendor.example", "http://www.vendor.example/products/help_main.aspx?id=Personal Address History Tracker",
+                      "http://www.vendor.example/register.aspx"}, Ui.Opened())
     End Sub
 
     <Fact>

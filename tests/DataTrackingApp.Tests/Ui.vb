@@ -39,10 +39,17 @@ Friend Module Ui
         Next
     End Sub
 
-    ''' <summary>What xdg-open was handed so far, one line each.</summary>
+    ''' <summary>What xdg-open was handed so far, one line each, sorted.</summary>
     Public Function Opened() As String()
-        Threading.Thread.Sleep(300)
-        Return File.ReadAllLines(opened_log)
+        ' xdg-open runs on its own: wait until the log stops growing.
+        Dim seen As String() = {}
+        For i As Integer = 1 To 10
+            Threading.Thread.Sleep(300)
+            Dim now_seen As String() = File.ReadAllLines(opened_log)
+            If now_seen.Length > 0 And now_seen.Length = seen.Length Then Exit For
+            seen = now_seen
+        Next
+        Return File.ReadAllLines(opened_log).OrderBy(Function(l) l, StringComparer.Ordinal).ToArray()
     End Function
 
     ''' <summary>The main window as the program starts it; the splash (and on the first start the
