@@ -36,7 +36,7 @@ Module subs
     ''' The photo organiser's trial and key check, in the way of Applist.check_key_icr. The trial
     ''' starts at the earliest of the folder's creation time and the last-write times of the files
     ''' directly in it; the imported photos below it keep their old dates and do not count. After
-    ''' the trial a key.txt must pass the same formula as the trackers' keys; without one maxlimit
+    ''' the trial a key.txt must pass the same formula as the trackers' keys; without it maxlimit
     ''' is shown, where a key can be entered.
     ''' </summary>
     Public Function check_key_photo(ByVal folder As String, ByVal key_num As Integer, ByVal key_den As Integer) As Boolean
@@ -62,7 +62,7 @@ Module subs
         End If
 
         If IO.File.Exists(dts.subdirkey & "key.txt") Then
-            Dim line1 As String = IO.File.ReadAllText(dts.subdirkey & "key.txt").Trim()
+            Dim line1 As String = IO.File.ReadAllLines(dts.subdirkey & "key.txt").FirstOrDefault()
             If IsNumeric(line1) AndAlso line1.Length = 11 AndAlso CInt(CInt(line1.Substring(0, 5)) * key_num / key_den) = CInt(line1.Substring(5, 6)) Then
                 Return True
             End If

@@ -41,6 +41,14 @@ Public Class BudgetTests
                End Sub
     End Function
 
+    ''' <summary>Opens last month's budget, then this month's.</summary>
+    Private Sub Last_month_then_this_month(ByVal b As Data_Tracking_App.S2S_main)
+        Choose_month(b, last_month)
+        b.Button1.PerformClick()
+        Choose_month(b, Today)
+        b.Button1.PerformClick()
+    End Sub
+
     Private Shared ReadOnly new_month_defaults As Action(Of Form)() = {Ui.Click("Continue"), Ui.Says("Previous month doesn't exist, Copying default Categories")}
 
     <Fact>
@@ -66,12 +74,7 @@ Public Class BudgetTests
     <Fact>
     Public Sub A_new_month_copies_the_previous_month_and_adds_its_savings_to_the_totals()
         Dim copied As String() = Nothing
-        In_budget(Sub(b)
-                      Choose_month(b, last_month)
-                      b.Button1.PerformClick()
-                      Choose_month(b, Today)
-                      b.Button1.PerformClick()
-                  End Sub, new_month_defaults(0), new_month_defaults(1),
+        In_budget(AddressOf Last_month_then_this_month, new_month_defaults(0), new_month_defaults(1),
                   Allocate(Sub(a)
                                Double_click(a.ListView1, "Groceries")
                                Double_click(a.ListView2, "Travel Savings")
@@ -135,12 +138,7 @@ Public Class BudgetTests
     <Fact>
     Public Sub Copy_takes_the_previous_months_categories_after_asking()
         Dim copied As String() = Nothing
-        In_budget(Sub(b)
-                      Choose_month(b, last_month)
-                      b.Button1.PerformClick()
-                      Choose_month(b, Today)
-                      b.Button1.PerformClick()
-                  End Sub, new_month_defaults(0), new_month_defaults(1),
+        In_budget(AddressOf Last_month_then_this_month, new_month_defaults(0), new_month_defaults(1),
                   Allocate(Sub(a)
                                Ui.Activate(a.LinkLabel1)
                                Double_click(a.ListView2, "Travel Savings")

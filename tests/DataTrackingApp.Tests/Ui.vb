@@ -17,9 +17,11 @@ Friend Module Ui
     Public Function NewScratch() As String
         Reset_forms()
         Dim bin As String = Path.GetDirectoryName(opened_log)
-        Directory.CreateDirectory(bin)
-        File.WriteAllText(Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$@"" >> '" & opened_log & "'" & vbLf)
-        Process.Start("chmod", "+x """ & Path.Combine(bin, "xdg-open") & """").WaitForExit()
+        If Not File.Exists(Path.Combine(bin, "xdg-open")) Then
+            Directory.CreateDirectory(bin)
+            File.WriteAllText(Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$@"" >> '" & opened_log & "'" & vbLf)
+            Process.Start(New ProcessStartInfo("chmod", "+x """ & Path.Combine(bin, "xdg-open") & """") With {.UseShellExecute = False}).WaitForExit()
+        End If
         If Not Environment.GetEnvironmentVariable("PATH").StartsWith(bin) Then
             Environment.SetEnvironmentVariable("PATH", bin & ":" & Environment.GetEnvironmentVariable("PATH"))
         End If
@@ -93,7 +95,9 @@ Friend Module Ui
             If (Now - last_answer).TotalSeconds > 20 Then
                 If failure Is Nothing Then failure = New Exception("Dialog left open: " & Describe(top))
                 last_answer = Now
-                top.Close()
+                For Each stuck As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).Reverse().ToList()
+                    stuck.Close()
+                Next
             End If
             Return
         End If
