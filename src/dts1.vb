@@ -243,7 +243,7 @@ Partial Public Class dts1
                 End If
         End Select
 
-        fill_list()
+        Me.BeginInvoke(New MethodInvoker(AddressOf fill_list))
 
     End Sub
 

@@ -14,6 +14,16 @@ Public Class RecordsFormTests
         d.Button5.PerformClick()
     End Sub
 
+    ''' <summary>A mouse click on the list's first column header, through Mono's own header control
+    ''' (it raises ColumnClick from its mouse-up), then the posted messages.</summary>
+    Private Shared Sub Click_header(ByVal list As ListView)
+        Dim header As Control = CType(GetType(ListView).GetField("header_control", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(list), Control)
+        For Each raise As String In {"OnMouseDown", "OnMouseUp"}
+            GetType(Control).GetMethod(raise, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(header, {New MouseEventArgs(MouseButtons.Left, 1, 20, 5, 0)})
+        Next
+        Application.DoEvents()
+    End Sub
+
     <Fact>
     Public Sub Opens_on_its_stage_with_the_template_fields_and_the_stage_records()
         Directory.CreateDirectory(tracker)
@@ -190,9 +200,9 @@ Public Class RecordsFormTests
                                      Assert.Equal({"2006 2 Oak Ave Shelbyville.xml"}, Names(d))
                                      d.ButtonShowAll.PerformClick()
                                      Assert.Equal(2, Names(d).Length)
-                                     d.ListView1.GetType().GetMethod("OnColumnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(d.ListView1, {New ColumnClickEventArgs(0)})
+                                     Click_header(d.ListView1)
                                      Assert.StartsWith("2001", Names(d)(0))
-                                     d.ListView1.GetType().GetMethod("OnColumnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(d.ListView1, {New ColumnClickEventArgs(0)})
+                                     Click_header(d.ListView1)
                                      Assert.StartsWith("2006", Names(d)(0))
                                  End Sub)
     End Sub
