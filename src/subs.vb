@@ -23,8 +23,10 @@ Module subs
     ''' <summary>
     ''' Hands a file or a web address to the program the desktop opens it with. On Linux, Mono's
     ''' own shell start gives up before it tries xdg-open, so xdg-open is started directly there.
+    ''' An existing file or folder goes by its full path ("C:/..." would be taken for a web address).
     ''' </summary>
     Public Sub start_file(ByVal target As String)
+        If IO.File.Exists(target) Or IO.Directory.Exists(target) Then target = IO.Path.GetFullPath(target)
         If Environment.OSVersion.Platform = PlatformID.Unix Then
             Process.Start(New ProcessStartInfo("xdg-open", """" & target & """") With {.UseShellExecute = False})
         Else

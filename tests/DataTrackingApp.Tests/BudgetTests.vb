@@ -176,6 +176,6 @@ Public Class BudgetTests
         Assert.Contains("Budget for " & Today.Month & "/" & Today.Year, page)
         Assert.Contains("<tr><td>Groceries</td><td>300</td></tr>", page)
         Assert.Contains("<b>Spending:300</b>", page)
-        Assert.Contains(base & "print_budget.html", Ui.Opened())
+        Assert.Contains(Path.Combine(scratch, base & "print_budget.html"), Ui.Opened())
     End Sub
 End Class

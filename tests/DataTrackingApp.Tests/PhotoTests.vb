@@ -183,7 +183,7 @@ Public Class PhotoTests
         Assert.Contains("a.jpg", page)
         Assert.Contains("b.jpg", page)
         Assert.Contains("<br>Sunset</td>", page)
-        Assert.Contains(books & "photobook.html", Ui.Opened())
+        Assert.Contains(Path.Combine(scratch, books & "photobook.html"), Ui.Opened())
     End Sub
 
     ''' <summary>Only files directly in the organiser's folder date its trial; imported photos

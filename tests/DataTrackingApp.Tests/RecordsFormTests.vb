@@ -97,7 +97,7 @@ Public Class RecordsFormTests
                                      Ui.Activate(d.LinkLabel9)
                                  End Sub)
         Assert.Contains("Phone Number: 555 1234", File.ReadAllText(print & "Reading_mode.txt"))
-        Assert.Contains(print & "Reading_mode.txt", Ui.Opened())
+        Assert.Contains(Path.Combine(scratch, print & "Reading_mode.txt"), Ui.Opened())
     End Sub
 
     <Fact>
@@ -110,7 +110,7 @@ Public Class RecordsFormTests
                                      d.ListView1.Items(0).Selected = True
                                      Ui.Activate(d.ListView1)
                                  End Sub, Ui.Says("Open file in associated application"))
-        Assert.Contains(tracker & stage & " lease.pdf", Ui.Opened())
+        Assert.Contains(Path.Combine(scratch, tracker & stage & " lease.pdf"), Ui.Opened())
     End Sub
 
     <Fact>
@@ -154,7 +154,7 @@ Public Class RecordsFormTests
         For Each report In {print & "Print_Selections.txt", tracker & "key/Personal Address History Tracker.txt", print & "exportall.html"}
             Assert.Contains("2 Oak Ave", File.ReadAllText(report))
             Assert.Contains("1 Main St", File.ReadAllText(report))
-            Assert.Contains(report, Ui.Opened())
+            Assert.Contains(Path.Combine(scratch, report), Ui.Opened())
         Next
     End Sub
 

@@ -158,7 +158,7 @@ Public Class WorkflowTests
         Assert.Contains("Personal Address History Tracker - " & current, report)
         Assert.Contains("2001 1 Main St Springfield", report)
         Assert.Contains("Phone Number: 555 1234", report)
-        Assert.Contains(print & "Print_Workflow_Details.txt", Ui.Opened())
+        Assert.Contains(Path.Combine(scratch, print & "Print_Workflow_Details.txt"), Ui.Opened())
         Assert.Equal("pdf", File.ReadAllText(tracker & current & "_tg_ deed.pdf"))
         Assert.False(File.Exists(tracker & current & "_tg_ other.xml"))
     End Sub
