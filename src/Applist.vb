@@ -59,7 +59,7 @@ Partial Public Class Applist
         main_dir = dir
         photo_dir = main_dir & "Photo Organizer by EvraNo/" 'the organiser's own folder, its trial runs from here
         photo_data_dir = photo_dir & "PhotoBooks/" 'every subfolder is a PhotoBook
-        photo_flag_dir = photo_dir & "settings/" 'flags of the tips not to show again
+        photo_flag_dir = dirv3 & "settings/" 'flags of the tips not to show again, kept out of photo_dir whose times date the trial
         first_time_install = False
         subs.cd(dir)
 

@@ -206,4 +206,33 @@ Public Class PhotoTests
                                                        End Sub)
         Assert.True(Directory.Exists(organiser & "key"))
     End Sub
+
+    ''' <summary>Moves the organiser's folder and the files directly in it back by some days, as if
+    ''' that much time had passed.</summary>
+    Private Shared Sub Days_pass(ByVal days As Integer)
+        For Each f As String In Directory.GetFiles(organiser)
+            File.SetLastWriteTime(f, File.GetLastWriteTime(f).AddDays(-days))
+        Next
+        Directory.SetLastWriteTime(organiser, Directory.GetCreationTime(organiser).AddDays(-days))
+    End Sub
+
+    <Fact>
+    Public Sub A_tip_ticked_inside_the_trial_does_not_restart_it()
+        Directory.CreateDirectory(books)
+        Dim main = Ui.Start_fresh()
+        Dim view = Function(job As Action(Of Data_Tracking_App.photo_view)) As Action(Of Form)
+                       Return Sub(f)
+                                  job(CType(f, Data_Tracking_App.photo_view))
+                                  f.Close()
+                              End Sub
+                   End Function
+        Ui.Run(Sub() main.Buttonphoto.PerformClick(), view(Sub(v) Return))
+        Days_pass(6)
+        Ui.Run(Sub() main.Buttonphoto.PerformClick(), view(Sub(v) v.Button2.PerformClick()), Ui.Enter_text("Family"), Ui.Tick_and("Ok"))
+        Days_pass(3)
+        Ui.Run(Sub() main.Buttonphoto.PerformClick(), Sub(f)
+                                                           Assert.IsType(Of Data_Tracking_App.maxlimit)(f)
+                                                           f.Close()
+                                                       End Sub)
+    End Sub
 End Class
