@@ -30,8 +30,9 @@ Public Class S2S_main
     End Sub
 
     ''' <summary>
-    ''' Points the folders at the chosen month, making them when missing; new_month tells that
-    ''' the month has no budget lines yet. Choosing the month already shown changes nothing.
+    ''' Points the folders at the chosen month, which are made only when its budget is opened;
+    ''' new_month tells that the month has no budget lines yet. Choosing the month already shown
+    ''' changes nothing.
     ''' </summary>
     Private Sub set_month()
         If sel_month = ComboBox1.Text And sel_year = ComboBox2.Text Then Exit Sub
@@ -40,32 +41,30 @@ Public Class S2S_main
         data1_dir_spending = data1_dir_base & sel_year & sel_month & "/spending/"
         data1_dir_saving = data1_dir_base & sel_year & sel_month & "/saving/"
         data1_dir_saving_acc = data1_dir_base & "saving_acc/"
-        subs.cd(data1_dir_spending)
-        subs.cd(data1_dir_saving)
-        subs.cd(data1_dir_saving_acc)
-        new_month = IO.Directory.GetFiles(data1_dir_spending).Length = 0 And IO.Directory.GetFiles(data1_dir_saving).Length = 0
+        new_month = Not IO.Directory.Exists(data1_dir_spending) OrElse IO.Directory.GetFiles(data1_dir_spending).Length = 0 And IO.Directory.GetFiles(data1_dir_saving).Length = 0
         total_income = 0
-        If IO.Directory.Exists(data1_dir_base & sel_year & sel_month & "/income/") Then
-            For Each income_file As IO.FileInfo In New IO.DirectoryInfo(data1_dir_base & sel_year & sel_month & "/income/").GetFiles("Income___*.xml")
-                total_income = CInt(IO.Path.GetFileNameWithoutExtension(income_file.Name).Substring(9))
+        If IO.Directory.Exists(data1_dir_base & "income/") Then
+            For Each income_file As IO.FileInfo In New IO.DirectoryInfo(data1_dir_base & "income/").GetFiles(sel_year & sel_month & "___*.xml")
+                total_income = CInt(Split(IO.Path.GetFileNameWithoutExtension(income_file.Name), "___")(1))
             Next
         End If
         Labeli.Text = Format(total_income, "###,##0")
     End Sub
 
     ''' <summary>
-    ''' The income is kept as the other amounts are, in a name: "&lt;month&gt;/income/Income___2500.xml".
+    ''' The income is kept as the other amounts are, in a name, outside the month folders so that
+    ''' it makes none: "income/20243___2500.xml" for March 2024.
     ''' </summary>
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         Dim input_value As String = InputBox("Income for " & sel_month & "/" & sel_year, "Income", total_income)
         If input_value > "" Then
             If IsNumeric(input_value) Then
-                Dim income_dir As String = data1_dir_base & sel_year & sel_month & "/income/"
+                Dim income_dir As String = data1_dir_base & "income/"
                 subs.cd(income_dir)
-                For Each income_file As String In IO.Directory.GetFiles(income_dir, "Income___*.xml")
+                For Each income_file As String In IO.Directory.GetFiles(income_dir, sel_year & sel_month & "___*.xml")
                     IO.File.Delete(income_file)
                 Next
-                subs.cf(income_dir, "Income___" & CInt(input_value) & ".xml")
+                subs.cf(income_dir, sel_year & sel_month & "___" & CInt(input_value) & ".xml")
                 total_income = CInt(input_value)
                 Labeli.Text = Format(total_income, "###,##0")
             Else
@@ -75,6 +74,9 @@ Public Class S2S_main
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        subs.cd(data1_dir_spending)
+        subs.cd(data1_dir_saving)
+        subs.cd(data1_dir_saving_acc)
         If new_month Then S2S_new_month2.ShowDialog()
         S2s_allocate.ShowDialog()
     End Sub

@@ -86,6 +86,20 @@ Public Class BudgetTests
     End Sub
 
     <Fact>
+    Public Sub A_month_only_looked_at_or_given_its_income_makes_no_folder_and_the_next_month_gets_the_defaults()
+        Dim spending As String() = Nothing
+        In_budget(Sub(b)
+                      Choose_month(b, last_month)
+                      Ui.Activate(b.LinkLabel1)
+                      Choose_month(b, Today)
+                      Assert.False(Directory.Exists(base & last_month.Year & last_month.Month))
+                      Assert.False(Directory.Exists(this_month))
+                      b.Button1.PerformClick()
+                  End Sub, Ui.Enter_text("1200"), new_month_defaults(0), new_month_defaults(1), Allocate(Sub(a) spending = Lines(a.ListView1)))
+        Assert.Equal(15, spending.Length)
+    End Sub
+
+    <Fact>
     Public Sub The_income_is_kept_with_the_month_and_the_budget_shows_what_is_unallocated_and_the_shares()
         Dim shown As String = Nothing
         In_budget(Sub(b)
@@ -99,7 +113,7 @@ Public Class BudgetTests
                                shown = a.Labelun.Text & "|" & a.Labelsp.Text & "|" & a.Labelsa.Text
                            End Sub), Ui.Enter_text("300"), Ui.Enter_text("200"))
         Assert.Equal("2,000|300 (12 % of Income)|200 (8 % of Income)", shown)
-        Assert.True(File.Exists(this_month & "income/Income___2500.xml"))
+        Assert.True(File.Exists(base & "income/" & Today.Year & Today.Month & "___2500.xml"))
         Ui.Reset_forms()
         Dim main = Ui.Start_main(Ui.Click("Continue to Apps"))
         Ui.Run(Sub() main.Button44.PerformClick(), Sub(f)
