@@ -18,7 +18,7 @@ Public Class Custom
         Next
         If TextBox1.Text.Trim() = "" Or fields.Count < 3 Then
             MsgBox("Please enter the name of the App and at least 3 field names, one per line.")
-        ElseIf fields.Exists(Function(field) Not Xml.XmlReader.IsName(Replace(field, " ", "_"))) Then
+        ElseIf fields.Exists(Function(field) Not Xml.XmlReader.IsName(Replace(field, " ", "_")) Or field.Contains(":")) Then
             MsgBox("Field names are letters, digits and spaces and begin with a letter.")
         Else
             Dim mywriter As New System.Xml.XmlTextWriter(dts1.subdirkey & "temp.xml", Nothing)
