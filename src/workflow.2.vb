@@ -87,13 +87,16 @@ Public Class workflow1
 
             Dim dir As New System.IO.DirectoryInfo(dts.subdir)
             Dim filelist As System.IO.FileInfo() = Nothing
-            filelist = dir.GetFiles("*" & mainfilelist(i).Name.Substring(0, mainfilelist(i).Name.IndexOf(".xml")) & "_tg_*.*")
+            filelist = dir.GetFiles(mainfilelist(i).Name.Substring(0, mainfilelist(i).Name.IndexOf(".xml")) & "_tg_*.*")
+            ' Unassigned records carry no stage prefix: they are the files without "_tg_".
+            If chk_new.Name = "00-Unassigned" Then filelist = dir.GetFiles("*.*").Where(Function(f) f.Name.IndexOf("_tg_") = -1).ToArray()
             Array.Sort(filelist, New ListSort(dts.sort_num))
             For Each mainfilename As System.IO.FileInfo In filelist
                 ' The item text is whatever follows the first "_tg_", so
-                ' "01-Review_tg_Invoice.xml" is listed as "Invoice.xml". Other handlers rebuild
-                ' the file name from this text plus the list's Name.
-                chk_new.Items.Add(mainfilename.Name.Substring(mainfilename.Name.IndexOf("_tg_") + 4))
+                ' "01-Review_tg_Invoice.xml" is listed as "Invoice.xml"; an unassigned record is
+                ' listed by its whole name. Other handlers rebuild the file name from this text plus
+                ' the list's Name.
+                chk_new.Items.Add(If(chk_new.Name = "00-Unassigned", mainfilename.Name, mainfilename.Name.Substring(mainfilename.Name.IndexOf("_tg_") + 4)))
             Next
             If Not i = mainfilelist.Count - 1 Then
                 Dim btnMove_down As New Button
@@ -117,6 +120,8 @@ Public Class workflow1
     End Sub
 
     Private Sub preview(ByVal sender As Object, ByVal e As EventArgs)
+        ' A click that leaves no item selected (an empty list) has nothing to show.
+        If CType(sender, CheckedListBox).SelectedItem Is Nothing Then Exit Sub
         Dim file As String = sender.name & "_tg_" & CType(sender, CheckedListBox).SelectedItem
         Dim content As String = ""
 
@@ -132,9 +137,9 @@ Public Class workflow1
             file = sender.name & "_tg_" & CType(sender, CheckedListBox).SelectedItem
         End If
 
-        ' Only the text after the first dot is tested. "notes.xml" is read as a record, while
-        ' "scan.pdf" or "a.b.xml" is handed to the shell's associated program.
-        If Not file.Substring(file.IndexOf(".") + 1) = "xml" Then
+        ' Only the text after the last dot is tested. "notes.xml" or "a.b.xml" is read as a record,
+        ' while "scan.pdf" is handed to the shell's associated program.
+        If Not file.Substring(file.LastIndexOf(".") + 1) = "xml" Then
             If MessageBox.Show("Open file in associated application for the type of file", "Open file", MessageBoxButtons.OKCancel, MessageBoxIcon.None, MessageBoxDefaultButton.Button1) = DialogResult.OK Then
                 System.Diagnostics.Process.Start(dts1.subdir & file)
             Else
@@ -383,7 +388,7 @@ Public Class workflow1
                     End If
                     ' The same extension rule as preview applies; field values are decrypted under
                     ' the same enc-marker and password rule.
-                    If selected_file.Substring(selected_file.IndexOf(".") + 1) = "xml" Then
+                    If selected_file.Substring(selected_file.LastIndexOf(".") + 1) = "xml" Then
                         objWriter.WriteLine("         " & checklist.Items(ii).ToString.Substring(0, checklist.Items(ii).ToString.IndexOf(".xml")))
                         xmlDoc = New XmlDocument()
                         xmlDoc.Load(dts.subdir & selected_file)

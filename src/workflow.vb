@@ -62,7 +62,7 @@ Public Class workflow
                 files_to_fill = source_dir.GetFiles("**.*")
             Else
                 ' Stage records are named stage & "_tg_" & record, e.g. "Review_tg_report.xml".
-                files_to_fill = source_dir.GetFiles("*" & (fi(i).Name).Substring(0, (fi(i).Name).IndexOf(".xml")) & "_tg_*.*")
+                files_to_fill = source_dir.GetFiles((fi(i).Name).Substring(0, (fi(i).Name).IndexOf(".xml")) & "_tg_*.*")
             End If
 
             Array.Sort(files_to_fill, New ListSort(dts.sort_num)) 'sort files
@@ -305,9 +305,9 @@ Public Class workflow
                         FILE = CLB_List.Name & "_tg_" & CLB_List.Items(j).ToString
                     End If
 
-                    ' The extension is taken after the first dot, so "a.b.xml" gives "b.xml" and
-                    ' is reported as an attachment.
-                    If FILE.Substring(FILE.IndexOf(".") + 1) = "xml" Then
+                    ' The extension is taken after the last dot, so "a.b.xml" is a record and
+                    ' "scan.pdf" an attachment.
+                    If FILE.Substring(FILE.LastIndexOf(".") + 1) = "xml" Then
                         objWriter2.WriteLine("         " & CLB_List.Items(j).ToString.Substring(0, CLB_List.Items(j).ToString.IndexOf(".xml")))
                         Dim root As New Xml.XmlDocument()
                         ' No resolver means external DTDs or entities are not fetched while

@@ -91,8 +91,8 @@ Public Class workflow_stages
             lnk.ForeColor = Color.DarkMagenta
             AddHandler lnk.Click, AddressOf add_data
             ' The count in brackets includes every top-level file in subdir whose name starts with
-            ' the stage name, so attachments are counted as well as records.
-            lnk.Text = dra1.Name.Substring(0, dra1.Name.IndexOf(".xml")) & " (" & My.Computer.FileSystem.GetFiles(dts1.subdir, FileIO.SearchOption.SearchTopLevelOnly, dra1.Name.Substring(0, dra1.Name.IndexOf(".xml")) + "*.*").Count & ")"
+            ' the stage name and its tag, so attachments are counted as well as records.
+            lnk.Text = dra1.Name.Substring(0, dra1.Name.IndexOf(".xml")) & " (" & My.Computer.FileSystem.GetFiles(dts1.subdir, FileIO.SearchOption.SearchTopLevelOnly, dra1.Name.Substring(0, dra1.Name.IndexOf(".xml")) + "_tg_*.*").Count & ")"
             lnk.Font = New Font("Arial", 10, FontStyle.Regular)
             lnk.Width = 300
             TableLayoutPanel1.Controls.Add(lnk, 2, r)
@@ -495,11 +495,12 @@ Public Class workflow_stages
         ss = ""
         For i As Integer = 0 To ListView1.Items.Count - 1
 
-            ' A status heading is written only when the status changes, and a stage line only when
-            ' the stage changes. This relies on the list order set by fill_todo_list.
+            ' A status heading is written only when the status changes, and a stage line when the
+            ' stage or the status changes. This relies on the list order set by fill_todo_list.
             If s <> ListView1.Items(i).Text Then
                 objWriter.WriteLine(vbCrLf + ListView1.Items(i).Text)
                 s = ListView1.Items(i).Text
+                ss = ""
             End If
             If ss <> ListView1.Items(i).SubItems(1).Text Then
                 objWriter.WriteLine(vbTab + ListView1.Items(i).SubItems(1).Text)

@@ -199,6 +199,7 @@ Public Class WorkflowTests
         For Each task In {"paint", "clean", "fix"}
             File.WriteAllText(tracker & "key/todo/" & current & "_tg_2030-01-01_" & task & ".xml", "")
         Next
+        File.WriteAllText(tracker & "key/todo/" & current & "_tg_2020-01-01_old.xml", "")
         On_stages(Sub(f)
                       f.Button2.PerformClick()
                       f.Button4.PerformClick()
@@ -206,13 +207,14 @@ Public Class WorkflowTests
                       f.Button2.PerformClick()
                       f.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.SubItems(2).Text = "clean").Checked = True
                       f.Button4.PerformClick()
-                      Assert.Equal({"fix"}, f.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(2).Text).ToArray())
+                      Assert.Equal({"fix", "old"}, f.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(2).Text).ToArray())
                       Ui.Activate(f.LinkLabel3)
                       Ui.Activate(f.LinkLabel6)
                   End Sub, Ui.Says("Please select any item above"), Ui.Says("Please select any item above"), Ui.Says("Delete selected ToDo items?", "Yes"))
         Assert.True(File.Exists(tracker & "key/done/" & current & "_tg_" & Today.ToString("yyyy-MM-dd") & "_paint.xml"))
         Assert.False(File.Exists(tracker & "key/todo/" & current & "_tg_2030-01-01_clean.xml"))
         Assert.Contains("fix - Due By: 2030-01-01", File.ReadAllText(print & "Print_Reminder.txt"))
+        Assert.Contains("Past Due" & Environment.NewLine & vbTab & current, File.ReadAllText(print & "Print_Reminder.txt"))
         Assert.Contains("Marked Completed on: " & Today.ToString("yyyy-MM-dd") & vbTab & "paint", File.ReadAllText(print & "Print_completed.txt"))
     End Sub
 
@@ -228,6 +230,9 @@ Public Class WorkflowTests
                                Assert.Contains("120-Archive", w.ComboBox1.Items.Cast(Of Object)().Select(Function(i) i.ToString()))
                                w.ComboBox2.Text = "120-Archive"
                                w.Button2.PerformClick()
+                               w.ComboBox2.Text = "Address"
+                               w.Button1.PerformClick()
+                               Assert.Empty(Ui.All(w).OfType(Of CheckedListBox)().First(Function(c) c.Name = "Address").Items)
                                Dim list = Ui.All(w).OfType(Of CheckedListBox)().First(Function(c) c.Name = current)
                                list.SetItemChecked(list.Items.IndexOf("a.xml"), True)
                                w.ComboBox1.SelectedItem = city
@@ -235,7 +240,7 @@ Public Class WorkflowTests
                                w.Button5.PerformClick()
                                w.Button6.PerformClick()
                                Ui.Activate(w.LinkLabel1)
-                           End Sub, Ui.Says("Stage Added"), Ui.Says("Delete Stage?", "OK"), Ui.Says("Stage Deleted"))
+                           End Sub, Ui.Says("Stage Added"), Ui.Says("Delete Stage?", "OK"), Ui.Says("Stage Deleted"), Ui.Says("Stage Added"))
         Assert.False(File.Exists(tracker & "key/stages/120-Archive.xml"))
         Assert.True(File.Exists(tracker & city & "_tg_a.xml"))
         Assert.Contains(city & Environment.NewLine & "   a", File.ReadAllText(print & "Print_Workflow_Summary.txt"))
