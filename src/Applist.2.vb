@@ -57,7 +57,8 @@ Partial Public Class Applist
             Dim descstream As New FileStream(dirv3 + "customnames/name" & number & ".txt", FileMode.Open, FileAccess.Read)
             Dim desc As StreamReader = New StreamReader(descstream)
             desc.BaseStream.Seek(0, SeekOrigin.Begin)
-            Return desc.ReadLine()
+            get_name = desc.ReadLine()
+            desc.Close()
         Else
             Return "Custom " & number
         End If

@@ -113,6 +113,7 @@ Partial Public Class Applist
             If continue_status = False Then
                 Me.Close()
                 Application.Exit()
+                Exit Sub
             End If
         End If
         dts1.password = dts.password

@@ -50,11 +50,11 @@ Public Class ListSort
     End Function
 
     ''' <summary>
-    ''' The same rule as fill_list: anything not ending in "xml" after the first dot is an
+    ''' The same rule as fill_list: anything not ending in "xml" after the last dot is an
     ''' attachment, and a record with a copy under enc/ is encrypted.
     ''' </summary>
     Private Function file_type(ByVal file As IO.FileInfo) As String
-        If Not file.Name.Substring(file.Name.IndexOf(".") + 1) = "xml" Then
+        If Not file.Name.Substring(file.Name.LastIndexOf(".") + 1) = "xml" Then
             Return "attachment"
         ElseIf IO.File.Exists(file.DirectoryName & "/enc/" & file.Name) Then
             Return "data_encrypted"

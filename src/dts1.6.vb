@@ -105,7 +105,7 @@ Partial Public Class dts1
             Dim filename As String
             sw.Write(LabelApp.Text)
             For itm = 0 To ListView1.CheckedItems.Count - 1
-                If ListView1.CheckedItems.Item(itm).Text.Substring(ListView1.CheckedItems.Item(itm).Text.IndexOf(".") + 1) = "xml" Then
+                If ListView1.CheckedItems.Item(itm).Text.Substring(ListView1.CheckedItems.Item(itm).Text.LastIndexOf(".") + 1) = "xml" Then
                     sw.WriteLine()
                     sw.WriteLine()
                     If ListView1.CheckedItems.Item(itm).SubItems(2).Text = "" Then
@@ -149,7 +149,7 @@ Partial Public Class dts1
             Dim filename As String
             sw.Write(LabelApp.Text)
             For itm = 0 To ListView1.CheckedItems.Count - 1
-                If ListView1.CheckedItems.Item(itm).Text.Substring(ListView1.CheckedItems.Item(itm).Text.IndexOf(".") + 1) = "xml" Then
+                If ListView1.CheckedItems.Item(itm).Text.Substring(ListView1.CheckedItems.Item(itm).Text.LastIndexOf(".") + 1) = "xml" Then
                     sw.WriteLine()
                     sw.WriteLine()
                     If ListView1.CheckedItems.Item(itm).SubItems(2).Text = "" Then
@@ -225,7 +225,7 @@ Partial Public Class dts1
             sw_all = New StreamWriter(maindirprint & "showall.html")
 
             For itm2 = 0 To ListView1.Items.Count - 1
-                If ListView1.Items.Item(itm2).Text.Substring(ListView1.Items.Item(itm2).Text.IndexOf(".") + 1) = "xml" Then
+                If ListView1.Items.Item(itm2).Text.Substring(ListView1.Items.Item(itm2).Text.LastIndexOf(".") + 1) = "xml" Then
                     If ListView1.Items.Item(itm2).SubItems(2).Text = "" Then
                         filename1 = ListView1.Items.Item(itm2).Text
                     Else
@@ -252,12 +252,12 @@ Partial Public Class dts1
                     For i2 = 0 To Node2.ChildNodes.Count - 1
                         If File.Exists(subdir & "enc/" & only_filename_data) Then
                             If password > "" Then
-                                sw_all.WriteLine("<td valign=top>" & SymmetricDecryption(Node2.ChildNodes.Item(i2).InnerText.ToString()) & "</td>")
+                                sw_all.WriteLine("<td valign=top>" & Net.WebUtility.HtmlEncode(SymmetricDecryption(Node2.ChildNodes.Item(i2).InnerText.ToString())) & "</td>")
                             Else
-                                sw_all.WriteLine("<td valign=top>" & Node2.ChildNodes.Item(i2).InnerText.ToString() & "</td>")
+                                sw_all.WriteLine("<td valign=top>" & Net.WebUtility.HtmlEncode(Node2.ChildNodes.Item(i2).InnerText.ToString()) & "</td>")
                             End If
                         Else
-                            sw_all.WriteLine("<td valign=top>" & Node2.ChildNodes.Item(i2).InnerText.ToString() & "</td>")
+                            sw_all.WriteLine("<td valign=top>" & Net.WebUtility.HtmlEncode(Node2.ChildNodes.Item(i2).InnerText.ToString()) & "</td>")
                         End If
                     Next
                     sw_all.Write("</tr>")
@@ -287,7 +287,7 @@ Partial Public Class dts1
             sw_all = New StreamWriter(maindirprint & "exportall.html")
 
             For itm2 = 0 To ListView1.CheckedItems.Count - 1
-                If ListView1.CheckedItems.Item(itm2).Text.Substring(ListView1.CheckedItems.Item(itm2).Text.IndexOf(".") + 1) = "xml" Then
+                If ListView1.CheckedItems.Item(itm2).Text.Substring(ListView1.CheckedItems.Item(itm2).Text.LastIndexOf(".") + 1) = "xml" Then
                     If ListView1.CheckedItems.Item(itm2).SubItems(2).Text = "" Then
                         filename1 = ListView1.CheckedItems.Item(itm2).Text
                     Else
@@ -314,12 +314,12 @@ Partial Public Class dts1
                     For i2 = 0 To Node2.ChildNodes.Count - 1
                         If File.Exists(subdir & "enc/" & only_filename_data) Then
                             If password > "" Then
-                                sw_all.WriteLine("<td valign=top>" & SymmetricDecryption(Node2.ChildNodes.Item(i2).InnerText.ToString()) & "</td>")
+                                sw_all.WriteLine("<td valign=top>" & Net.WebUtility.HtmlEncode(SymmetricDecryption(Node2.ChildNodes.Item(i2).InnerText.ToString())) & "</td>")
                             Else
-                                sw_all.WriteLine("<td valign=top>" & Node2.ChildNodes.Item(i2).InnerText.ToString() & "</td>")
+                                sw_all.WriteLine("<td valign=top>" & Net.WebUtility.HtmlEncode(Node2.ChildNodes.Item(i2).InnerText.ToString()) & "</td>")
                             End If
                         Else
-                            sw_all.WriteLine("<td valign=top>" & Node2.ChildNodes.Item(i2).InnerText.ToString() & "</td>")
+                            sw_all.WriteLine("<td valign=top>" & Net.WebUtility.HtmlEncode(Node2.ChildNodes.Item(i2).InnerText.ToString()) & "</td>")
                         End If
                     Next
                     sw_all.Write("</tr>")

@@ -105,9 +105,10 @@ Partial Public Class dts1
         Dim url_string As String = "http://www.GardeDex.com?src=download_detail&app_id=" & online_app_id
         Dim start_counter As Integer = 1
         ' Rows are label/value control pairs taken in order, so the count must be even or Item(i +
-        ' 1) runs past the end. Three pairs with values a, b and c give "&v1=a&v2=b&v3=c".
+        ' 1) runs past the end. Three pairs with values a, b and c give "&v1=a&v2=b&v3=c"; each
+        ' value is escaped, so "a & b" goes as "a%20%26%20b".
         For i As Integer = 0 To tlp_detail.Controls.Count - 1 Step 2
-            url_string = url_string & "&v" & start_counter & "=" & tlp_detail.Controls.Item(i + 1).Text
+            url_string = url_string & "&v" & start_counter & "=" & Uri.EscapeDataString(tlp_detail.Controls.Item(i + 1).Text)
             start_counter = start_counter + 1
         Next
         ' The "#online" fragment is appended after every v field, so the renames below only touch

@@ -96,7 +96,7 @@ Partial Public Class dts1
                     ItemX = ListView1.Items.Add(FileInfoObject.Name)
                 End If
 
-                If Not FileInfoObject.Name.Substring(FileInfoObject.Name.IndexOf(".") + 1) = "xml" Then
+                If Not FileInfoObject.Name.Substring(FileInfoObject.Name.LastIndexOf(".") + 1) = "xml" Then
                     ItemX.SubItems.Add("attachment")
                     ItemX.BackColor = Color.AntiqueWhite
                 Else
@@ -273,7 +273,7 @@ Partial Public Class dts1
                 fileToLoad = ListView1.SelectedItems(0).SubItems(2).Text & "_tg_" & ListView1.SelectedItems(0).Text
 
             End If
-            If Not fileToLoad.Substring(fileToLoad.IndexOf(".") + 1) = "xml" Then
+            If Not fileToLoad.Substring(fileToLoad.LastIndexOf(".") + 1) = "xml" Then
                 If MessageBox.Show("Open file in associated application for the type of file", "Open file", MessageBoxButtons.OKCancel, MessageBoxIcon.None, MessageBoxDefaultButton.Button1) = System.Windows.Forms.DialogResult.OK Then
                     subs.start_file(subdir & fileToLoad)
                 Else

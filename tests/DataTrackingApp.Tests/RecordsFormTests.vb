@@ -250,8 +250,8 @@ Public Class RecordsFormTests
         Assert.Contains("1) pay rent", File.ReadAllText(print & "Todo_duewithin30days.txt"))
     End Sub
 
-    ''' <summary>The online link sends the fields as v1, v2 ...; Golf (id 67) moves v12 and v13
-    ''' up by one each, from the top down.</summary>
+    ''' <summary>The online link sends the fields as v1, v2 ..., each value escaped; Golf (id 67)
+    ''' moves v12 and v13 up by one each, from the top down.</summary>
     <Fact>
     Public Sub The_online_link_hands_the_fields_on_renumbered_for_golf()
         Dim main = Ui.Start_fresh()
@@ -260,12 +260,13 @@ Public Class RecordsFormTests
                                                f.Close()
                                            End Sub, Sub(f)
                                                         Dim d = CType(f, Data_Tracking_App.dts1)
-                                                        Ui.Fill(d, "Open", "", "", "", "", "", "", "", "", "", "", "twelve", "thirteen")
+                                                        Ui.Fill(d, "Open", "Bay & Hill #2", "", "", "", "", "", "", "", "", "", "twelve", "thirteen")
                                                         Ui.Activate(d.LinkLabel1)
                                                         f.Close()
                                                     End Sub)
         Dim url As String = Ui.Opened().Single()
         Assert.StartsWith("http://www.GardeDex.com?src=download_detail&app_id=67&v1=Open", url)
+        Assert.Contains("&v2=Bay%20%26%20Hill%20%232&v3=", url)
         Assert.Contains("&v13=twelve&v14=thirteen#online", url)
     End Sub
 End Class
