@@ -342,7 +342,8 @@ Public Class S2s_allocate
                     File.Copy(S2S_main.data1_dir_base & last_month & "/spending/" & file1.Name, S2S_main.data1_dir_spending & file1.Name, True)
                 Next
 
-                ' delete all files in saving folder
+                ' delete all files in saving folder, this month's amounts taken out of the totals first
+                S2S_main.clear_saving()
                 For Each foundFile As String In Directory.GetFiles(S2S_main.data1_dir_saving)
                     File.Delete(foundFile)
                 Next

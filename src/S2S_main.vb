@@ -52,6 +52,22 @@ Public Class S2S_main
     End Sub
 
     ''' <summary>
+    ''' Deletes the month's saving lines and takes each line's amount back out of its running total
+    ''' in saving_acc, so that the lines written again for the month are counted there only once.
+    ''' </summary>
+    Public Sub clear_saving()
+        For Each saving_file As IO.FileInfo In New IO.DirectoryInfo(data1_dir_saving).GetFiles("*___*.xml")
+            Dim line() As String = Split(IO.Path.GetFileNameWithoutExtension(saving_file.Name), "___")
+            For Each acc_file As IO.FileInfo In New IO.DirectoryInfo(data1_dir_saving_acc).GetFiles(line(0) & "___*.xml")
+                Dim total As Integer = CInt(Split(IO.Path.GetFileNameWithoutExtension(acc_file.Name), "___")(1)) - CInt(line(1))
+                acc_file.Delete()
+                subs.cf(data1_dir_saving_acc, line(0) & "___" & total & ".xml")
+            Next
+            saving_file.Delete()
+        Next
+    End Sub
+
+    ''' <summary>
     ''' The income is kept as the other amounts are, in a name, outside the month folders so that
     ''' it makes none: "income/20243___2500.xml" for March 2024.
     ''' </summary>

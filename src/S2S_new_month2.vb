@@ -26,11 +26,12 @@ Public Class S2S_new_month2
                 If MsgBox("Categories already exist, Overwrite with last months descriptions and budget numbers?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     clear_existing_cat_file = True
 
-                    ' Only the spending files are deleted here. Saving files with the same name
-                    ' get replaced by the copy below.
+                    ' The spending and saving files are deleted here; the saving amounts are
+                    ' taken out of the running totals, which the copy below adds them to again.
                     For Each f As String In Directory.GetFiles(S2S_main.data1_dir_spending)
                         File.Delete(f)
                     Next
+                    S2S_main.clear_saving()
                 Else
                     clear_existing_cat_file = False
                 End If

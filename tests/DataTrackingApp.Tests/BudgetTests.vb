@@ -163,13 +163,16 @@ Public Class BudgetTests
                   End Sub,
                   Allocate(Sub(a)
                                Ui.Activate(a.LinkLabel1)
+                               Ui.Activate(a.LinkLabel2)
+                               Double_click(a.ListView2, "Travel Savings")
                                Ui.Activate(a.LinkLabel7)
                                copied = Lines(a.ListView1).Concat(Lines(a.ListView2)).ToArray()
-                           End Sub), Ui.Enter_text("Rent"), Ui.Says("Categories already exist, Overwrite", "Yes"), Ui.Says("Savings amounts have been reset to 0"))
+                           End Sub), Ui.Enter_text("Rent"), Ui.Enter_text("Travel Savings"), Ui.Enter_text("30"), Ui.Says("Categories already exist, Overwrite", "Yes"), Ui.Says("Savings amounts have been reset to 0"))
         Assert.Contains("Boat fuel=0", copied)
         Assert.Contains("Groceries=0", copied)
         Assert.Contains("Travel Savings=0", copied)
         Assert.DoesNotContain("Rent=0", copied)
+        Assert.True(File.Exists(base & "saving_acc/Travel Savings___50.xml"))
     End Sub
 
     <Fact>
