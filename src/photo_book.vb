@@ -6,12 +6,12 @@ Public Class photo_book
     Private Sub photo_book_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim caption As String
         dinfo1 = New System.IO.DirectoryInfo(Applist.book_for_folder)
-        files1 = dinfo1.GetFiles("*.*")
+        files1 = subs.photo_files(Applist.book_for_folder)
         Dim fv(files1.Count - 1) As Integer
 
         For i = 0 To files1.Count - 1
 
-            ' Every file in the folder is opened as an image. The image is disposed right away
+            ' Every photo in the folder is opened as an image. The image is disposed right away
             ' because Image.FromFile keeps the file locked, which would block File.Delete.
             Dim i3 As Drawing.Image = Drawing.Image.FromFile(files1(i).FullName)
             If (i3.Width < i3.Height) Then
@@ -132,7 +132,7 @@ Public Class photo_book
         Dim caption As String
         Dim dinfo1 As New System.IO.DirectoryInfo(Applist.book_for_folder)
         Dim files1() As System.IO.FileInfo
-        files1 = dinfo1.GetFiles("*.*")
+        files1 = subs.photo_files(Applist.book_for_folder)
         Dim fv(files1.Count - 1) As Integer
 
         For i = 0 To files1.Count - 1

@@ -19,7 +19,12 @@ Public Class photo_rate
         Me.Text = "EvraNo Photo Organizer on your PC" & " - " & Applist.sel_tag
         get_tag_list()
         dInfo = New DirectoryInfo(Applist.book_for_folder)
-        files21 = dInfo.GetFiles("*.*", SearchOption.TopDirectoryOnly) 'import file list once
+        files21 = subs.photo_files(Applist.book_for_folder) 'import file list once
+        If files21.Count = 0 Then
+            MsgBox("No photos in this folder.")
+            Me.Close()
+            Exit Sub
+        End If
         PictureBox1.ImageLocation = files21(0).FullName
         Dim i As Image = Bitmap.FromFile(files21(0).FullName)
         If i.Width < i.Height Then
@@ -228,7 +233,7 @@ Public Class photo_rate
             System.IO.Directory.CreateDirectory(dir1 & ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr & "/" & "captions/")
         End If
 
-        If File.Exists(Applist.book_for_folder & "/captions/" & files21(int).Name.Substring(0, files21(int).Name.Length - 4) & ".txt") Then
+        If File.Exists(Applist.book_for_folder & "/captions/" & files21(int).Name.Substring(0, files21(int).Name.Length - 4) & ".txt") And Not File.Exists(dir1 & ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr & "/captions/" & files21(int).Name.Substring(0, files21(int).Name.Length - 4) & ".txt") Then
             File.Move(Applist.book_for_folder & "/captions/" & files21(int).Name.Substring(0, files21(int).Name.Length - 4) & ".txt", dir1 & ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr & "/captions/" & files21(int).Name.Substring(0, files21(int).Name.Length - 4) & ".txt")
         End If
 
@@ -270,7 +275,7 @@ Public Class photo_rate
 
         If IO.Directory.Exists(Applist.book_for_folder) Then
             Dim dInfo As New DirectoryInfo(Applist.book_for_folder)
-            Dim files As IO.FileInfo() = dInfo.GetFiles("*.*")
+            Dim files As IO.FileInfo() = subs.photo_files(Applist.book_for_folder)
 
             If files.Count > 0 Then
 

@@ -28,7 +28,7 @@ Public Class photo_view
 
 
         'create column headers for this tab.  Do NOT DELETE!
-        For i = 1 To 19
+        For i = 1 To 20
             create_header(Today.Year + 1 - i, i)
         Next
 
@@ -147,7 +147,7 @@ Public Class photo_view
 
         If Directory.Exists(Applist.book_for_folder) Then
             Dim di1 As New IO.DirectoryInfo(Applist.book_for_folder)
-            Dim diar1 As IO.FileInfo() = di1.GetFiles("*.*")
+            Dim diar1 As IO.FileInfo() = subs.photo_files(Applist.book_for_folder)
 
             If diar1.Count > 0 Then
 

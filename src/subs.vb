@@ -21,6 +21,15 @@ Module subs
     End Sub
 
     ''' <summary>
+    ''' The photos directly in a PhotoBook year folder: the .jpg, .png and .gif files that the
+    ''' organiser imports. Any other file there, such as a system thumbnail database or a note, is
+    ''' left out, since the photo screens open each file as an image.
+    ''' </summary>
+    Public Function photo_files(ByVal folder As String) As IO.FileInfo()
+        Return New IO.DirectoryInfo(folder).GetFiles("*.*").Where(Function(f) {".JPG", ".PNG", ".GIF"}.Contains(f.Extension.ToUpper)).ToArray()
+    End Function
+
+    ''' <summary>
     ''' Hands a file or a web address to the program the desktop opens it with. On Linux, Mono's
     ''' own shell start gives up before it tries xdg-open, so xdg-open is started directly there.
     ''' An existing file or folder goes by its full path ("C:/..." would be taken for a web address).

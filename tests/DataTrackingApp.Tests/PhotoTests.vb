@@ -116,9 +116,12 @@ Public Class PhotoTests
         Imported(Sub(v)
                      Photo(books & "Trip/2019/b.jpg", 2019)
                      Photo(books & "Trip/2019/c.jpg", 2019)
+                     Directory.CreateDirectory(books & "Trip/2018")
+                     File.WriteAllText(books & "Trip/2018/notes.txt", "not a photo")
                      Ui.Activate(v.LinkLabel2)
+                     Ui.Activate(Year_link(v, "Trip", 2018))
                      Ui.Activate(Year_link(v, "Trip", 2019))
-                 End Sub, Sub(f)
+                 End Sub, Ui.Says("No photos in this folder"), Sub(f)
                               Dim r = CType(f, Data_Tracking_App.photo_rate)
                               Dim photos = New DirectoryInfo(books & "Trip/2019").GetFiles("*.*").Select(Function(p) p.FullName).ToArray()
                               Assert.Equal(photos(0), r.PictureBox1.ImageLocation)
@@ -166,6 +169,8 @@ Public Class PhotoTests
                               r.Button4.PerformClick()
                               r.ComboBox3.SelectedItem = "Beach"
                               r.Button9.PerformClick()
+                              r.Button8.PerformClick()
+                              r.Button4.PerformClick()
                               r.Button2.PerformClick()
                               r.ComboBox3.SelectedItem = "000-Recycle Bin"
                               r.Button8.PerformClick()
