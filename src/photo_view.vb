@@ -168,7 +168,7 @@ Public Class photo_view
                     ' The caption comes from a .txt file with the photo's base name in the
                     ' "captions" subfolder. A missing caption file gives an empty caption.
                     txt = read_file(diar1(i).DirectoryName & "/captions/" & diar1(i).Name.Substring(0, diar1(i).Name.IndexOf(diar1(i).Extension)) & ".txt", 1)
-                    Dim ff As Image = ff.FromFile(diar1(i).FullName)
+                    Dim ff As Image = Image.FromFile(diar1(i).FullName)
                     If ff.Width < ff.Height Then
                         ' Integer sizing keeps the longest side within 450 pixels. A 800x600 photo
                         ' gives height 450*600/800 = 337.5, which is stored in an Integer as 338,
@@ -184,7 +184,7 @@ Public Class photo_view
                     If i < diar1.Count - 1 Then
                         txt = ""
                         txt = read_file(diar1(i + 1).DirectoryName & "/captions/" & diar1(i + 1).Name.Substring(0, diar1(i + 1).Name.IndexOf(diar1(i + 1).Extension)) & ".txt", 1)
-                        Dim ff1 As Image = ff1.FromFile(diar1(i + 1).FullName)
+                        Dim ff1 As Image = Image.FromFile(diar1(i + 1).FullName)
                         If ff1.Width < ff1.Height Then
                             height = 450 * ff1.Width / ff1.Height
                             start_width = height * ff1.Width / ff1.Height
