@@ -159,7 +159,7 @@ Public Class S2s_allocate
                 Else
                     ' With no matching monthly file, nothing is written for the month, but the
                     ' accumulated total below is still updated, using 0 as the old monthly amount.
-                    from_saving_file = CInt(0)
+                    from_saving_file = 0
                 End If
 
                 'check accumulated savings and subtract this months savings

@@ -471,7 +471,6 @@ Partial Public Class dts1
                 Dim sr As New StreamReader(cs)
 
                 decrypted = sr.ReadToEnd()
-                decrypted.ToString()
 
                 sr.Close()
                 retStr = decrypted

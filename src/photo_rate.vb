@@ -175,9 +175,8 @@ Public Class photo_rate
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         Me.Button1.Select()
         Me.TextBox1.Select()
-        Dim rating As Integer = 2000
-        rating = CInt(Me.ComboBox2.SelectedItem)
-        Timer1.Interval = rating * 1000
+        Dim seconds As Integer = CInt(Me.ComboBox2.SelectedItem)
+        Timer1.Interval = seconds * 1000
         Me.Timer1.Start()
     End Sub
 

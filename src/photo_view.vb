@@ -140,8 +140,7 @@ Public Class photo_view
         ' This needs a ComboBox named "Year" somewhere inside TableLayoutPanel1 with an item
         ' selected. Its value chooses the year subfolder to print.
         Dim ctrls() As Control = Me.TableLayoutPanel1.Controls.Find("Year", True)
-        Dim cb1 As New ComboBox
-        cb1 = CType(ctrls(0), ComboBox)
+        Dim cb1 As ComboBox = CType(ctrls(0), ComboBox)
         Applist.sel_yr = cb1.SelectedItem.ToString
         Applist.book_for_folder = e.Link.LinkData & "/" & Applist.sel_yr
 

@@ -177,8 +177,7 @@ Public Class workflow
                 ' disk; CLB_Control(0) assumes one match.
                 CLB_Control = flp_main.Controls.Find(fIo(i).Name.Substring(0, fIo(i).Name.IndexOf(".xml")), True)
 
-                Dim CLB_List As New CheckedListBox
-                CLB_List = CLB_Control(0)
+                Dim CLB_List As CheckedListBox = CLB_Control(0)
 
                 If CLB_List.CheckedItems.Count > 0 Then
 
@@ -244,7 +243,6 @@ Public Class workflow
 
         For i = 0 To fi.Count - 1
             CLB_Control = flp_main.Controls.Find(fi(i).Name.Substring(0, fi(i).Name.IndexOf(".xml")), True)
-            CLB_List = New CheckedListBox
             CLB_List = CLB_Control(0)
 
             ' Stages with no records get no heading in the report.
@@ -283,7 +281,6 @@ Public Class workflow
 
         For i = 0 To fi.Count - 1
             CLB_Control = flp_main.Controls.Find(fi(i).Name.Substring(0, fi(i).Name.IndexOf(".xml")), True)
-            CLB_List = New CheckedListBox
             CLB_List = CLB_Control(0)
 
             If CLB_List.Items.Count > 0 Then

@@ -189,7 +189,7 @@ Public Class workflow1
         Dim f_prefix_inc_source As String
 
         Dim oCntl() As Control
-        Dim checklist As New CheckedListBox
+        Dim checklist As CheckedListBox
 
         oCntl = flp_main.Controls.Find(src_file_in, True)
         checklist = CType(oCntl(0), CheckedListBox)
@@ -256,7 +256,7 @@ Public Class workflow1
             Dim mainfilelist As System.IO.FileInfo() = dir_stage.GetFiles("*.*")
 
             Dim oCntl() As Control
-            Dim checklist As New CheckedListBox
+            Dim checklist As CheckedListBox
             Dim f_prefix As String
             Dim f_prefix_inc_source As String
 
@@ -315,7 +315,7 @@ Public Class workflow1
         Array.Sort(mainfilelist, New clsCompareFileInfo())
 
         Dim oCntl() As Control
-        Dim checklist As New CheckedListBox
+        Dim checklist As CheckedListBox
 
         For i As Integer = 0 To mainfilelist.Count - 1
             oCntl = flp_main.Controls.Find(mainfilelist(i).Name.Substring(0, mainfilelist(i).Name.IndexOf(".xml")), True)
@@ -359,7 +359,7 @@ Public Class workflow1
         Array.Sort(mainfilelist, New clsCompareFileInfo())
 
         Dim oCntl() As Control
-        Dim checklist As New CheckedListBox
+        Dim checklist As CheckedListBox
 
 
         Dim selected_file As String
