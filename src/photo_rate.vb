@@ -1,7 +1,7 @@
 Imports System.IO
 Public Class photo_rate
 
-    Dim int As Integer = 0
+    Dim photo_index As Integer = 0
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Me.Close()
 
@@ -13,20 +13,20 @@ Public Class photo_rate
     End Sub
 
     Private Sub Form3_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        int = 0
+        photo_index = 0
         Label7.Text = ""
         Me.TextBox1.Select()
         Me.Text = "EvraNo Photo Organizer on your PC" & " - " & Applist.sel_tag
         get_tag_list()
         dInfo = New DirectoryInfo(Applist.book_for_folder)
-        files21 = subs.photo_files(Applist.book_for_folder) 'import file list once
-        If files21.Count = 0 Then
+        book_photos = subs.photo_files(Applist.book_for_folder) 'import file list once
+        If book_photos.Count = 0 Then
             MsgBox("No photos in this folder.")
             Me.Close()
             Exit Sub
         End If
-        PictureBox1.ImageLocation = files21(0).FullName
-        Dim i As Image = Bitmap.FromFile(files21(0).FullName)
+        PictureBox1.ImageLocation = book_photos(0).FullName
+        Dim i As Image = Bitmap.FromFile(book_photos(0).FullName)
         If i.Width < i.Height Then
             PictureBox1.Width = 450
             PictureBox1.Height = CInt(450 * i.Height / i.Width)
@@ -35,15 +35,15 @@ Public Class photo_rate
             PictureBox1.Height = CInt(800 * i.Height / i.Width)
         End If
         i.Dispose()
-        Me.Label4.Text = " of " & files21.Count
+        Me.Label4.Text = " of " & book_photos.Count
         Me.ComboBox1.Items.Clear()
-        For j = 0 To files21.Count - 1
+        For j = 0 To book_photos.Count - 1
             Me.ComboBox1.Items.Add(j + 1)
         Next
-        Me.ComboBox1.SelectedIndex = int
+        Me.ComboBox1.SelectedIndex = photo_index
         Me.ComboBox2.SelectedIndex = 1
         Dim sCaption As String = ""
-        sCaption = read_file(Applist.book_for_folder & "/captions/" & files21(0).Name.Substring(0, files21(0).Name.IndexOf(files21(0).Extension)) & ".txt", 0)
+        sCaption = read_file(Applist.book_for_folder & "/captions/" & book_photos(0).Name.Substring(0, book_photos(0).Name.IndexOf(book_photos(0).Extension)) & ".txt", 0)
         Me.TextBox1.Text = sCaption
     End Sub
 
@@ -61,7 +61,7 @@ Public Class photo_rate
     End Sub
 
     Dim dInfo As DirectoryInfo
-    Dim files21() As FileInfo
+    Dim book_photos() As FileInfo
     Dim dInfo99 As DirectoryInfo
     Dim files99() As FileInfo
     Private Sub slideshow(ByVal rating, ByVal seconds)
@@ -82,11 +82,11 @@ Public Class photo_rate
     End Sub
 
     Private Sub Save_caption()
-        If Me.TextBox1.Text > "" Or IO.File.Exists(Applist.book_for_folder & "/captions/" & files21(int).Name.Substring(0, files21(int).Name.Length - 4) & ".txt") Then
+        If Me.TextBox1.Text > "" Or IO.File.Exists(Applist.book_for_folder & "/captions/" & book_photos(photo_index).Name.Substring(0, book_photos(photo_index).Name.Length - 4) & ".txt") Then
             If System.IO.Directory.Exists(Applist.book_for_folder & "/captions/") = False Then
                 System.IO.Directory.CreateDirectory(Applist.book_for_folder & "/captions/")
             End If
-            Dim fs As FileStream = New FileStream(Applist.book_for_folder & "/captions/" & files21(int).Name.Substring(0, files21(int).Name.Length - 4) & ".txt", FileMode.Create, FileAccess.Write)
+            Dim fs As FileStream = New FileStream(Applist.book_for_folder & "/captions/" & book_photos(photo_index).Name.Substring(0, book_photos(photo_index).Name.Length - 4) & ".txt", FileMode.Create, FileAccess.Write)
             Dim sw As New StreamWriter(fs)
             sw.WriteLine(Me.TextBox1.Text)
             sw.Close()
@@ -95,20 +95,20 @@ Public Class photo_rate
     End Sub
     Private Sub load_next_photo()
         Me.TextBox1.Text = ""
-        Me.ComboBox1.SelectedItem = int + 2
-        If (int >= files21.Count - 1) Then 'last photo already processed 
+        Me.ComboBox1.SelectedItem = photo_index + 2
+        If (photo_index >= book_photos.Count - 1) Then 'last photo already processed 
             PictureBox1.ImageLocation = Nothing
-            int = int + 1
+            photo_index = photo_index + 1
             MsgBox("No more photos in this folder. Press Ok to continue.")
             Me.Close()
             Exit Sub
         End If
 
-        int = int + 1 'display next photo
+        photo_index = photo_index + 1 'display next photo
         PictureBox1.ImageLocation = Nothing
-        If File.Exists(files21(int).FullName) = True Then
-            PictureBox1.Load(files21(int).FullName)
-            Dim i As Image = Bitmap.FromFile(files21(int).FullName)
+        If File.Exists(book_photos(photo_index).FullName) = True Then
+            PictureBox1.Load(book_photos(photo_index).FullName)
+            Dim i As Image = Bitmap.FromFile(book_photos(photo_index).FullName)
             If i.Width < i.Height Then
                 PictureBox1.Width = 450
                 PictureBox1.Height = CInt(450 * i.Height / i.Width)
@@ -120,7 +120,7 @@ Public Class photo_rate
             Dim sCaption As String = ""
 
 
-            sCaption = read_file(files21(int).DirectoryName & "/captions/" & files21(int).Name.Substring(0, files21(int).Name.IndexOf(files21(int).Extension)) & ".txt", 0)
+            sCaption = read_file(book_photos(photo_index).DirectoryName & "/captions/" & book_photos(photo_index).Name.Substring(0, book_photos(photo_index).Name.IndexOf(book_photos(photo_index).Extension)) & ".txt", 0)
 
             Me.TextBox1.Text = sCaption
 
@@ -163,8 +163,8 @@ Public Class photo_rate
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Me.Button1.Select()
         Me.TextBox1.Select()
-        If int >= 1 Then
-            int = int - 2
+        If photo_index >= 1 Then
+            photo_index = photo_index - 2
             load_next_photo()
         Else
             MsgBox("First photo is already displayed")
@@ -183,15 +183,15 @@ Public Class photo_rate
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         Me.Button1.Select()
         Me.TextBox1.Select()
-        If Me.ComboBox1.SelectedItem > files21.Count Then _
-            Me.ComboBox1.SelectedItem = files21.Count
+        If Me.ComboBox1.SelectedItem > book_photos.Count Then _
+            Me.ComboBox1.SelectedItem = book_photos.Count
         If Me.ComboBox1.SelectedItem < 0 Then _
             Me.ComboBox1.SelectedItem = 1
         If Not IsNumeric(Me.ComboBox1.SelectedItem) Then _
             Me.ComboBox1.SelectedItem = 1
         If Me.ComboBox1.SelectedItem >= 1 Then
 
-            int = Me.ComboBox1.SelectedItem - 2
+            photo_index = Me.ComboBox1.SelectedItem - 2
             load_next_photo()
         Else
             MsgBox("First photo is already displayed")
@@ -199,14 +199,14 @@ Public Class photo_rate
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        If Me.ComboBox1.SelectedItem >= 1 And Me.ComboBox1.SelectedItem <= files21.Count Then
-            If Me.ComboBox1.SelectedItem = files21.Count Then
+        If Me.ComboBox1.SelectedItem >= 1 And Me.ComboBox1.SelectedItem <= book_photos.Count Then
+            If Me.ComboBox1.SelectedItem = book_photos.Count Then
 
                 Timer1.Stop()
                 Exit Sub
             Else
 
-                int = Me.ComboBox1.SelectedItem - 1
+                photo_index = Me.ComboBox1.SelectedItem - 1
                 load_next_photo()
             End If
         End If
@@ -222,9 +222,9 @@ Public Class photo_rate
 
         subs.cd(dir1 & Me.ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr)
 
-        If Not File.Exists(dir1 & ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr & "/" & files21(int).Name) Then
+        If Not File.Exists(dir1 & ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr & "/" & book_photos(photo_index).Name) Then
 
-            File.Move(files21(int).FullName, dir1 & ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr & "/" & files21(int).Name)
+            File.Move(book_photos(photo_index).FullName, dir1 & ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr & "/" & book_photos(photo_index).Name)
 
             End If
 
@@ -232,8 +232,8 @@ Public Class photo_rate
             System.IO.Directory.CreateDirectory(dir1 & ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr & "/" & "captions/")
         End If
 
-        If File.Exists(Applist.book_for_folder & "/captions/" & files21(int).Name.Substring(0, files21(int).Name.Length - 4) & ".txt") And Not File.Exists(dir1 & ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr & "/captions/" & files21(int).Name.Substring(0, files21(int).Name.Length - 4) & ".txt") Then
-            File.Move(Applist.book_for_folder & "/captions/" & files21(int).Name.Substring(0, files21(int).Name.Length - 4) & ".txt", dir1 & ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr & "/captions/" & files21(int).Name.Substring(0, files21(int).Name.Length - 4) & ".txt")
+        If File.Exists(Applist.book_for_folder & "/captions/" & book_photos(photo_index).Name.Substring(0, book_photos(photo_index).Name.Length - 4) & ".txt") And Not File.Exists(dir1 & ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr & "/captions/" & book_photos(photo_index).Name.Substring(0, book_photos(photo_index).Name.Length - 4) & ".txt") Then
+            File.Move(Applist.book_for_folder & "/captions/" & book_photos(photo_index).Name.Substring(0, book_photos(photo_index).Name.Length - 4) & ".txt", dir1 & ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr & "/captions/" & book_photos(photo_index).Name.Substring(0, book_photos(photo_index).Name.Length - 4) & ".txt")
         End If
 
         load_next_photo()
@@ -242,9 +242,9 @@ Public Class photo_rate
 
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
         subs.cd(dir1 & Me.ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr)
-        If Not File.Exists(dir1 & ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr & "/" & files21(int).Name) Then
+        If Not File.Exists(dir1 & ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr & "/" & book_photos(photo_index).Name) Then
 
-            File.Copy(files21(int).FullName, dir1 & ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr & "/" & files21(int).Name, True)
+            File.Copy(book_photos(photo_index).FullName, dir1 & ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr & "/" & book_photos(photo_index).Name, True)
 
         End If
 
@@ -252,11 +252,11 @@ Public Class photo_rate
             System.IO.Directory.CreateDirectory(dir1 & ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr & "/" & "captions/")
         End If
 
-        If File.Exists(Applist.book_for_folder & "/captions/" & files21(int).Name.Substring(0, files21(int).Name.Length - 4) & ".txt") Then
+        If File.Exists(Applist.book_for_folder & "/captions/" & book_photos(photo_index).Name.Substring(0, book_photos(photo_index).Name.Length - 4) & ".txt") Then
 
-            If Not File.Exists(dir1 & ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr & "/" & "captions/" & files21(int).Name.Substring(0, files21(int).Name.Length - 4) & ".txt") Then
+            If Not File.Exists(dir1 & ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr & "/" & "captions/" & book_photos(photo_index).Name.Substring(0, book_photos(photo_index).Name.Length - 4) & ".txt") Then
 
-                File.Copy(Applist.book_for_folder & "/captions/" & files21(int).Name.Substring(0, files21(int).Name.Length - 4) & ".txt", dir1 & ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr & "/" & "captions/" & files21(int).Name.Substring(0, files21(int).Name.Length - 4) & ".txt")
+                File.Copy(Applist.book_for_folder & "/captions/" & book_photos(photo_index).Name.Substring(0, book_photos(photo_index).Name.Length - 4) & ".txt", dir1 & ComboBox3.SelectedItem.ToString & "/" & Applist.sel_yr & "/" & "captions/" & book_photos(photo_index).Name.Substring(0, book_photos(photo_index).Name.Length - 4) & ".txt")
 
             End If
         End If

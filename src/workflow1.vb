@@ -8,7 +8,7 @@ Imports System.Xml
 ''' encrypted.
 ''' </summary>
 Public Class workflow1
-    Dim flp_main As New TableLayoutPanel
+    Dim tlp_main As New TableLayoutPanel
     Dim stages_count As Integer
 
     Private Sub workflow_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -26,18 +26,18 @@ Public Class workflow1
 
         ' The panel stays hidden while it is cleared and refilled, and is shown again only after
         ' every row is added.
-        flp_main.Visible = False
+        tlp_main.Visible = False
 
-        flp_main.Controls.Clear()
+        tlp_main.Controls.Clear()
 
         'Set Properties of TableLayoutPanel
-        flp_main.Dock = DockStyle.Fill
-        flp_main.RowCount = 2
-        flp_main.ColumnCount = 1
-        flp_main.GrowStyle = TableLayoutPanelGrowStyle.AddRows
-        flp_main.AutoScroll = True
-        SplitContainer3.Panel1.Controls.Add(flp_main)
-        flp_main.Focus()
+        tlp_main.Dock = DockStyle.Fill
+        tlp_main.RowCount = 2
+        tlp_main.ColumnCount = 1
+        tlp_main.GrowStyle = TableLayoutPanelGrowStyle.AddRows
+        tlp_main.AutoScroll = True
+        SplitContainer3.Panel1.Controls.Add(tlp_main)
+        tlp_main.Focus()
 
         Dim dir_stage As New System.IO.DirectoryInfo(dts.subdirkey & "stages/")
         If Not System.IO.Directory.Exists(dts.subdirkey & "stages/") Then
@@ -58,7 +58,7 @@ Public Class workflow1
             ' Every file in the stages folder is expected to have ".xml" in its name; the text
             ' before it is the stage name.
             label_new.Text = mainfilelist(i).Name.Substring(0, mainfilelist(i).Name.IndexOf(".xml"))
-            flp_main.Controls.Add(label_new, 0, counter)
+            tlp_main.Controls.Add(label_new, 0, counter)
             counter = counter + 1
 
             Dim flowpanel_new As New FlowLayoutPanel
@@ -66,7 +66,7 @@ Public Class workflow1
             flowpanel_new.FlowDirection = FlowDirection.TopDown
             flowpanel_new.AutoSize = True
 
-            flp_main.Controls.Add(flowpanel_new, 0, counter)
+            tlp_main.Controls.Add(flowpanel_new, 0, counter)
             counter = counter + 1
 
             ' Create CheckBoxList Dynamically
@@ -110,13 +110,13 @@ Public Class workflow1
                 ' sorted order, e.g. "01-Review---02-Done". move_right_click splits it at the
                 ' first "---".
                 btnMove_down.Tag = mainfilelist(i).Name.Substring(0, mainfilelist(i).Name.IndexOf(".xml")) & "---" & mainfilelist(i + 1).Name.Substring(0, mainfilelist(i + 1).Name.IndexOf(".xml"))
-                flp_main.Controls.Add(btnMove_down, 0, counter)
+                tlp_main.Controls.Add(btnMove_down, 0, counter)
                 AddHandler btnMove_down.Click, AddressOf move_right_click
                 counter = counter + 1
 
             End If
         Next
-        flp_main.Visible = True
+        tlp_main.Visible = True
     End Sub
 
     Private Sub preview(ByVal sender As Object, ByVal e As EventArgs)
@@ -191,7 +191,7 @@ Public Class workflow1
         Dim oCntl() As Control
         Dim checklist As CheckedListBox
 
-        oCntl = flp_main.Controls.Find(src_file_in, True)
+        oCntl = tlp_main.Controls.Find(src_file_in, True)
         checklist = CType(oCntl(0), CheckedListBox)
 
         If checklist.CheckedItems.Count > 0 Then
@@ -262,7 +262,7 @@ Public Class workflow1
 
             Array.Sort(mainfilelist, New clsCompareFileInfo())
             For i As Integer = 0 To mainfilelist.Count - 1
-                oCntl = flp_main.Controls.Find(mainfilelist(i).Name.Substring(0, mainfilelist(i).Name.IndexOf(".xml")), True)
+                oCntl = tlp_main.Controls.Find(mainfilelist(i).Name.Substring(0, mainfilelist(i).Name.IndexOf(".xml")), True)
                 checklist = CType(oCntl(0), CheckedListBox)
 
                 If checklist.CheckedItems.Count > 0 Then
@@ -318,7 +318,7 @@ Public Class workflow1
         Dim checklist As CheckedListBox
 
         For i As Integer = 0 To mainfilelist.Count - 1
-            oCntl = flp_main.Controls.Find(mainfilelist(i).Name.Substring(0, mainfilelist(i).Name.IndexOf(".xml")), True)
+            oCntl = tlp_main.Controls.Find(mainfilelist(i).Name.Substring(0, mainfilelist(i).Name.IndexOf(".xml")), True)
             checklist = CType(oCntl(0), CheckedListBox)
 
             ' Stages with no listed items are left out. Items come from the lists on screen, so
@@ -367,7 +367,7 @@ Public Class workflow1
         Dim xmlNode As XmlNode
 
         For i As Integer = 0 To mainfilelist.Count - 1
-            oCntl = flp_main.Controls.Find(mainfilelist(i).Name.Substring(0, mainfilelist(i).Name.IndexOf(".xml")), True)
+            oCntl = tlp_main.Controls.Find(mainfilelist(i).Name.Substring(0, mainfilelist(i).Name.IndexOf(".xml")), True)
             checklist = CType(oCntl(0), CheckedListBox)
 
             If checklist.Items.Count > 0 Then
