@@ -30,7 +30,7 @@ Partial Public Class dts1
                 aLabel.Font = New System.Drawing.Font("Arial", 10, FontStyle.Regular)
                 aLabel.Name = "label_" & i
                 ' Underscores in element names show as spaces, so "Due_Date" becomes "Due Date".
-                aLabel.Text = Replace(FirstNode.ChildNodes.Item(i).Name.ToString, "_", " ")
+                aLabel.Text = Replace(FirstNode.ChildNodes.Item(i).Name, "_", " ")
                 tlp_detail.Controls.Add(aLabel, 0, i)
 
                 Dim atextbox As New System.Windows.Forms.TextBox

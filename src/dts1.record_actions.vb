@@ -119,15 +119,15 @@ Partial Public Class dts1
 
                     Node = XmlDocument.DocumentElement
                     For i = 0 To Node.ChildNodes.Count - 1
-                        sw.Write(Replace(Node.ChildNodes.Item(i).Name.ToString(), "_", " ") & ": ")
+                        sw.Write(Replace(Node.ChildNodes.Item(i).Name, "_", " ") & ": ")
                         If File.Exists(subdir & "enc/" & only_filename_data) Then
                             If password > "" Then
-                                sw.WriteLine(SymmetricDecryption(Node.ChildNodes.Item(i).InnerText.ToString()))
+                                sw.WriteLine(SymmetricDecryption(Node.ChildNodes.Item(i).InnerText))
                             Else
-                                sw.WriteLine(Node.ChildNodes.Item(i).InnerText.ToString())
+                                sw.WriteLine(Node.ChildNodes.Item(i).InnerText)
                             End If
                         Else
-                            sw.WriteLine(Node.ChildNodes.Item(i).InnerText.ToString())
+                            sw.WriteLine(Node.ChildNodes.Item(i).InnerText)
                         End If
                     Next
                 End If
@@ -163,15 +163,15 @@ Partial Public Class dts1
 
                     Node = XmlDocument.DocumentElement
                     For i = 0 To Node.ChildNodes.Count - 1
-                        sw.Write(Replace(Node.ChildNodes.Item(i).Name.ToString(), "_", " ") & ": ")
+                        sw.Write(Replace(Node.ChildNodes.Item(i).Name, "_", " ") & ": ")
                         If File.Exists(subdir & "enc/" & only_filename_data) Then
                             If password > "" Then
-                                sw.WriteLine(SymmetricDecryption(Node.ChildNodes.Item(i).InnerText.ToString()))
+                                sw.WriteLine(SymmetricDecryption(Node.ChildNodes.Item(i).InnerText))
                             Else
-                                sw.WriteLine(Node.ChildNodes.Item(i).InnerText.ToString())
+                                sw.WriteLine(Node.ChildNodes.Item(i).InnerText)
                             End If
                         Else
-                            sw.WriteLine(Node.ChildNodes.Item(i).InnerText.ToString())
+                            sw.WriteLine(Node.ChildNodes.Item(i).InnerText)
                         End If
                     Next
                 End If
@@ -242,7 +242,7 @@ Partial Public Class dts1
                         sw_all.WriteLine()
                         sw_all.Write("<tr>")
                         For i2 = 0 To Node2.ChildNodes.Count - 1
-                            sw_all.Write("<th>" & Replace(Node2.ChildNodes.Item(i2).Name.ToString(), "_", " ") & "</th>")
+                            sw_all.Write("<th>" & Replace(Node2.ChildNodes.Item(i2).Name, "_", " ") & "</th>")
                         Next
                         sw_all.Write("</tr>")
                         header_cnt += 1
@@ -252,12 +252,12 @@ Partial Public Class dts1
                     For i2 = 0 To Node2.ChildNodes.Count - 1
                         If File.Exists(subdir & "enc/" & only_filename_data) Then
                             If password > "" Then
-                                sw_all.WriteLine("<td valign=top>" & Net.WebUtility.HtmlEncode(SymmetricDecryption(Node2.ChildNodes.Item(i2).InnerText.ToString())) & "</td>")
+                                sw_all.WriteLine("<td valign=top>" & Net.WebUtility.HtmlEncode(SymmetricDecryption(Node2.ChildNodes.Item(i2).InnerText)) & "</td>")
                             Else
-                                sw_all.WriteLine("<td valign=top>" & Net.WebUtility.HtmlEncode(Node2.ChildNodes.Item(i2).InnerText.ToString()) & "</td>")
+                                sw_all.WriteLine("<td valign=top>" & Net.WebUtility.HtmlEncode(Node2.ChildNodes.Item(i2).InnerText) & "</td>")
                             End If
                         Else
-                            sw_all.WriteLine("<td valign=top>" & Net.WebUtility.HtmlEncode(Node2.ChildNodes.Item(i2).InnerText.ToString()) & "</td>")
+                            sw_all.WriteLine("<td valign=top>" & Net.WebUtility.HtmlEncode(Node2.ChildNodes.Item(i2).InnerText) & "</td>")
                         End If
                     Next
                     sw_all.Write("</tr>")
@@ -304,7 +304,7 @@ Partial Public Class dts1
                         sw_all.WriteLine()
                         sw_all.Write("<tr>")
                         For i2 = 0 To Node2.ChildNodes.Count - 1
-                            sw_all.Write("<th>" & Replace(Node2.ChildNodes.Item(i2).Name.ToString(), "_", " ") & "</th>")
+                            sw_all.Write("<th>" & Replace(Node2.ChildNodes.Item(i2).Name, "_", " ") & "</th>")
                         Next
                         sw_all.Write("</tr>")
                         header_cnt += 1
@@ -314,12 +314,12 @@ Partial Public Class dts1
                     For i2 = 0 To Node2.ChildNodes.Count - 1
                         If File.Exists(subdir & "enc/" & only_filename_data) Then
                             If password > "" Then
-                                sw_all.WriteLine("<td valign=top>" & Net.WebUtility.HtmlEncode(SymmetricDecryption(Node2.ChildNodes.Item(i2).InnerText.ToString())) & "</td>")
+                                sw_all.WriteLine("<td valign=top>" & Net.WebUtility.HtmlEncode(SymmetricDecryption(Node2.ChildNodes.Item(i2).InnerText)) & "</td>")
                             Else
-                                sw_all.WriteLine("<td valign=top>" & Net.WebUtility.HtmlEncode(Node2.ChildNodes.Item(i2).InnerText.ToString()) & "</td>")
+                                sw_all.WriteLine("<td valign=top>" & Net.WebUtility.HtmlEncode(Node2.ChildNodes.Item(i2).InnerText) & "</td>")
                             End If
                         Else
-                            sw_all.WriteLine("<td valign=top>" & Net.WebUtility.HtmlEncode(Node2.ChildNodes.Item(i2).InnerText.ToString()) & "</td>")
+                            sw_all.WriteLine("<td valign=top>" & Net.WebUtility.HtmlEncode(Node2.ChildNodes.Item(i2).InnerText) & "</td>")
                         End If
                     Next
                     sw_all.Write("</tr>")

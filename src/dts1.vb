@@ -300,8 +300,8 @@ Partial Public Class dts1
                     LabelX.Size = New System.Drawing.Size(180, 40)
                     LabelX.Font = New System.Drawing.Font("Arial", 10, FontStyle.Regular)
                     LabelX.Name = "label_" & i
-                    LabelX.Text = Replace(docmain.ChildNodes.Item(i).Name.ToString, "_", " ")
-                    for_clipboard = for_clipboard & vbCrLf & Replace(docmain.ChildNodes.Item(i).Name.ToString, "_", " ") & ": "
+                    LabelX.Text = Replace(docmain.ChildNodes.Item(i).Name, "_", " ")
+                    for_clipboard = for_clipboard & vbCrLf & Replace(docmain.ChildNodes.Item(i).Name, "_", " ") & ": "
                     tlp_detail.Controls.Add(LabelX, 0, i)
                     Dim TextBoxX As New TextBox()
 
@@ -313,16 +313,16 @@ Partial Public Class dts1
                     TextBoxX.Name = "TB__" & i
                     If System.IO.File.Exists(subdir & "enc/" & only_filename_data) Then
                         If password > "" Then
-                            TextBoxX.Text = SymmetricDecryption(docmain.ChildNodes.Item(i).InnerText.ToString)
-                            for_clipboard = for_clipboard & SymmetricDecryption(docmain.ChildNodes.Item(i).InnerText.ToString)
+                            TextBoxX.Text = SymmetricDecryption(docmain.ChildNodes.Item(i).InnerText)
+                            for_clipboard = for_clipboard & SymmetricDecryption(docmain.ChildNodes.Item(i).InnerText)
                         Else
-                            TextBoxX.Text = docmain.ChildNodes.Item(i).InnerText.ToString
-                            for_clipboard = for_clipboard & docmain.ChildNodes.Item(i).InnerText.ToString
+                            TextBoxX.Text = docmain.ChildNodes.Item(i).InnerText
+                            for_clipboard = for_clipboard & docmain.ChildNodes.Item(i).InnerText
 
                         End If
                     Else
-                        TextBoxX.Text = docmain.ChildNodes.Item(i).InnerText.ToString
-                        for_clipboard = for_clipboard & docmain.ChildNodes.Item(i).InnerText.ToString
+                        TextBoxX.Text = docmain.ChildNodes.Item(i).InnerText
+                        for_clipboard = for_clipboard & docmain.ChildNodes.Item(i).InnerText
                     End If
                     tlp_detail.Controls.Add(TextBoxX, 1, i)
                 Next

@@ -247,10 +247,10 @@ Public Class workflow
 
             ' Stages with no records get no heading in the report.
             If CLB_List.Items.Count > 0 Then
-                If fi(i).Name.ToString.IndexOf(".xml") = -1 Then
-                    objWriter2.WriteLine(fi(i).Name.ToString)
+                If fi(i).Name.IndexOf(".xml") = -1 Then
+                    objWriter2.WriteLine(fi(i).Name)
                 Else
-                    objWriter2.WriteLine(fi(i).Name.ToString.Substring(0, fi(i).Name.ToString.IndexOf(".xml")))
+                    objWriter2.WriteLine(fi(i).Name.Substring(0, fi(i).Name.IndexOf(".xml")))
                 End If
                 For j = 0 To CLB_List.Items.Count - 1
                     ' Records without ".xml" are listed as attachments.
@@ -284,10 +284,10 @@ Public Class workflow
             CLB_List = CLB_Control(0)
 
             If CLB_List.Items.Count > 0 Then
-                If fi(i).Name.ToString.IndexOf(".xml") = -1 Then
-                    objWriter2.WriteLine(fi(i).Name.ToString)
+                If fi(i).Name.IndexOf(".xml") = -1 Then
+                    objWriter2.WriteLine(fi(i).Name)
                 Else
-                    objWriter2.WriteLine(fi(i).Name.ToString.Substring(0, fi(i).Name.ToString.IndexOf(".xml")))
+                    objWriter2.WriteLine(fi(i).Name.Substring(0, fi(i).Name.IndexOf(".xml")))
                 End If
 
                 ' if phase is 00-unassigned
@@ -315,18 +315,18 @@ Public Class workflow
                         For k = 0 To node.ChildNodes.Count - 1
                             ' Underscores in element names print as spaces, e.g. "Due_Date"
                             ' becomes "Due Date".
-                            objWriter2.Write("                  " & Replace(node.ChildNodes.Item(k).Name.ToString, "_", " ") & ": ")
+                            objWriter2.Write("                  " & Replace(node.ChildNodes.Item(k).Name, "_", " ") & ": ")
 
                             ' Values are decrypted only when an encrypted copy exists in enc/ and
                             ' a password is set; otherwise the stored text is written as is.
                             If IO.File.Exists(dts.subdir + "enc/" + FILE) Then
                                 If dts.password > "" Then
-                                    objWriter2.WriteLine(dts.SymmetricDecryption((node.ChildNodes.Item(k).InnerText.ToString)))
+                                    objWriter2.WriteLine(dts.SymmetricDecryption(node.ChildNodes.Item(k).InnerText))
                                 Else
-                                    objWriter2.WriteLine((node.ChildNodes.Item(k).InnerText.ToString))
+                                    objWriter2.WriteLine(node.ChildNodes.Item(k).InnerText)
                                 End If
                             Else
-                                objWriter2.WriteLine((node.ChildNodes.Item(k).InnerText.ToString))
+                                objWriter2.WriteLine(node.ChildNodes.Item(k).InnerText)
                             End If
                         Next
                         objWriter2.WriteLine("")

@@ -153,18 +153,18 @@ Public Class workflow1
 
             xmlNode = xmlDoc.DocumentElement
             For j As Integer = 0 To xmlNode.ChildNodes.Count - 1
-                content = content & vbCrLf & Replace(xmlNode.ChildNodes.Item(j).Name.ToString, "_", " ") & ": "
+                content = content & vbCrLf & Replace(xmlNode.ChildNodes.Item(j).Name, "_", " ") & ": "
                 ' Each child element's text is decrypted on its own, and only when the enc marker
                 ' exists and a password is set. With no password, the stored text is shown
                 ' unchanged.
                 If IO.File.Exists(dts1.subdir & "enc/" & selected_filename) Then
                     If dts1.password > "" Then
-                        content = content & dts1.SymmetricDecryption(xmlNode.ChildNodes.Item(j).InnerText.ToString)
+                        content = content & dts1.SymmetricDecryption(xmlNode.ChildNodes.Item(j).InnerText)
                     Else
-                        content = content & xmlNode.ChildNodes.Item(j).InnerText.ToString
+                        content = content & xmlNode.ChildNodes.Item(j).InnerText
                     End If
                 Else
-                    content = content & xmlNode.ChildNodes.Item(j).InnerText.ToString
+                    content = content & xmlNode.ChildNodes.Item(j).InnerText
 
                 End If
 
@@ -325,10 +325,10 @@ Public Class workflow1
             ' the report matches the last refresh, not the folder's current contents.
             If checklist.Items.Count > 0 Then
 
-                If mainfilelist(i).Name.ToString.IndexOf(".xml") = -1 Then
-                    objWriter.WriteLine(mainfilelist(i).Name.ToString)
+                If mainfilelist(i).Name.IndexOf(".xml") = -1 Then
+                    objWriter.WriteLine(mainfilelist(i).Name)
                 Else
-                    objWriter.WriteLine(mainfilelist(i).Name.ToString.Substring(0, mainfilelist(i).Name.ToString.IndexOf(".xml")))
+                    objWriter.WriteLine(mainfilelist(i).Name.Substring(0, mainfilelist(i).Name.IndexOf(".xml")))
                 End If
 
                 For ii = 0 To checklist.Items.Count - 1
@@ -372,10 +372,10 @@ Public Class workflow1
 
             If checklist.Items.Count > 0 Then
 
-                If mainfilelist(i).Name.ToString.IndexOf(".xml") = -1 Then
-                    objWriter.WriteLine(mainfilelist(i).Name.ToString)
+                If mainfilelist(i).Name.IndexOf(".xml") = -1 Then
+                    objWriter.WriteLine(mainfilelist(i).Name)
                 Else
-                    objWriter.WriteLine(mainfilelist(i).Name.ToString.Substring(0, mainfilelist(i).Name.ToString.IndexOf(".xml")))
+                    objWriter.WriteLine(mainfilelist(i).Name.Substring(0, mainfilelist(i).Name.IndexOf(".xml")))
                 End If
 
                 For ii = 0 To checklist.Items.Count - 1
@@ -396,16 +396,16 @@ Public Class workflow1
                         xmlNode = xmlDoc.DocumentElement
 
                         For j As Integer = 0 To xmlNode.ChildNodes.Count - 1
-                            objWriter.Write("                  " & Replace(xmlNode.ChildNodes.Item(j).Name.ToString, "_", " ") & ": ")
+                            objWriter.Write("                  " & Replace(xmlNode.ChildNodes.Item(j).Name, "_", " ") & ": ")
 
                             If IO.File.Exists(dts.subdir & "enc/" & selected_file) Then
                                 If dts.password > "" Then
-                                    objWriter.WriteLine(dts.SymmetricDecryption(xmlNode.ChildNodes.Item(j).InnerText.ToString))
+                                    objWriter.WriteLine(dts.SymmetricDecryption(xmlNode.ChildNodes.Item(j).InnerText))
                                 Else
-                                    objWriter.WriteLine(xmlNode.ChildNodes.Item(j).InnerText.ToString)
+                                    objWriter.WriteLine(xmlNode.ChildNodes.Item(j).InnerText)
                                 End If
                             Else
-                                objWriter.WriteLine(xmlNode.ChildNodes.Item(j).InnerText.ToString)
+                                objWriter.WriteLine(xmlNode.ChildNodes.Item(j).InnerText)
                             End If
 
 

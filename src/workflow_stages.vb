@@ -284,10 +284,10 @@ Public Class workflow_stages
         For Each dra1 As FileInfo In diar1
             ' Any file in subdir that is not .xml is treated as an attachment, which is why
             ' attach_files refuses .xml files.
-            If dra1.Name.ToString.IndexOf(".xml") = -1 Then
-                objWriter.WriteLine(dra1.Name.ToString.Substring(dra1.Name.ToString.IndexOf("_tg_") + 4) + " - attachment")
+            If dra1.Name.IndexOf(".xml") = -1 Then
+                objWriter.WriteLine(dra1.Name.Substring(dra1.Name.IndexOf("_tg_") + 4) + " - attachment")
             Else
-                objWriter.WriteLine(dra1.Name.ToString.Substring(dra1.Name.ToString.IndexOf("_tg_") + 4).Substring(0, dra1.Name.ToString.Substring(dra1.Name.ToString.IndexOf("_tg_") + 4).ToString.IndexOf(".xml")))
+                objWriter.WriteLine(dra1.Name.Substring(dra1.Name.IndexOf("_tg_") + 4).Substring(0, dra1.Name.Substring(dra1.Name.IndexOf("_tg_") + 4).IndexOf(".xml")))
             End If
             If dra1.Extension = ".xml" Then
                 Dim xmlDoc As New System.Xml.XmlDocument
@@ -300,17 +300,17 @@ Public Class workflow_stages
                 ' Each child element of the root is one field. Underscores in element names are
                 ' printed as spaces.
                 For i1 = 0 To xmlRoot.ChildNodes.Count - 1
-                    objWriter.Write("                  " + Replace(xmlRoot.ChildNodes.Item(i1).Name.ToString, "_", " ") + ": ")
+                    objWriter.Write("                  " + Replace(xmlRoot.ChildNodes.Item(i1).Name, "_", " ") + ": ")
                     ' Values are decrypted only when a same-named file exists under enc/ and a
                     ' password is set. Otherwise the stored text is printed unchanged.
                     If IO.File.Exists(dts.subdir + "enc/" + dra1.Name) Then
                         If dts.password > "" Then
-                            objWriter.WriteLine(dts.SymmetricDecryption(xmlRoot.ChildNodes.Item(i1).InnerText.ToString))
+                            objWriter.WriteLine(dts.SymmetricDecryption(xmlRoot.ChildNodes.Item(i1).InnerText))
                         Else
-                            objWriter.WriteLine(xmlRoot.ChildNodes.Item(i1).InnerText.ToString)
+                            objWriter.WriteLine(xmlRoot.ChildNodes.Item(i1).InnerText)
                         End If
                     Else
-                        objWriter.WriteLine(xmlRoot.ChildNodes.Item(i1).InnerText.ToString)
+                        objWriter.WriteLine(xmlRoot.ChildNodes.Item(i1).InnerText)
                     End If
                 Next
                 objWriter.WriteLine("")
@@ -375,14 +375,14 @@ Public Class workflow_stages
         For Each dra1 As FileInfo In diar1
             ' A stage heading is written each time the prefix changes. This relies on the sort
             ' keeping each stage's files together.
-            If dra1.Name.ToString.Substring(0, dra1.Name.ToString.IndexOf("_tg_")) <> s Then
-                objWriter.WriteLine(dra1.Name.ToString.Substring(0, dra1.Name.ToString.IndexOf("_tg_")))
-                s = dra1.Name.ToString.Substring(0, dra1.Name.ToString.IndexOf("_tg_"))
+            If dra1.Name.Substring(0, dra1.Name.IndexOf("_tg_")) <> s Then
+                objWriter.WriteLine(dra1.Name.Substring(0, dra1.Name.IndexOf("_tg_")))
+                s = dra1.Name.Substring(0, dra1.Name.IndexOf("_tg_"))
             End If
-            If dra1.Name.ToString.IndexOf(".xml") = -1 Then
-                objWriter.WriteLine(vbTab + dra1.Name.ToString.Substring(dra1.Name.ToString.IndexOf("_tg_") + 4) + " - attachment")
+            If dra1.Name.IndexOf(".xml") = -1 Then
+                objWriter.WriteLine(vbTab + dra1.Name.Substring(dra1.Name.IndexOf("_tg_") + 4) + " - attachment")
             Else
-                objWriter.WriteLine(vbTab + dra1.Name.ToString.Substring(dra1.Name.ToString.IndexOf("_tg_") + 4).Substring(0, dra1.Name.ToString.Substring(dra1.Name.ToString.IndexOf("_tg_") + 4).ToString.IndexOf(".xml")))
+                objWriter.WriteLine(vbTab + dra1.Name.Substring(dra1.Name.IndexOf("_tg_") + 4).Substring(0, dra1.Name.Substring(dra1.Name.IndexOf("_tg_") + 4).IndexOf(".xml")))
             End If
             If dra1.Extension = ".xml" Then
                 Dim xmlDoc As New System.Xml.XmlDocument
@@ -392,15 +392,15 @@ Public Class workflow_stages
                 xmlRoot = xmlDoc.DocumentElement
                 Dim i1 As Integer
                 For i1 = 0 To xmlRoot.ChildNodes.Count - 1
-                    objWriter.Write(vbTab + vbTab + Replace(xmlRoot.ChildNodes.Item(i1).Name.ToString, "_", " ") + ": ")
+                    objWriter.Write(vbTab + vbTab + Replace(xmlRoot.ChildNodes.Item(i1).Name, "_", " ") + ": ")
                     If IO.File.Exists(dts.subdir + "enc/" + dra1.Name) Then
                         If dts.password > "" Then
-                            objWriter.WriteLine(dts.SymmetricDecryption(xmlRoot.ChildNodes.Item(i1).InnerText.ToString))
+                            objWriter.WriteLine(dts.SymmetricDecryption(xmlRoot.ChildNodes.Item(i1).InnerText))
                         Else
-                            objWriter.WriteLine(xmlRoot.ChildNodes.Item(i1).InnerText.ToString)
+                            objWriter.WriteLine(xmlRoot.ChildNodes.Item(i1).InnerText)
                         End If
                     Else
-                        objWriter.WriteLine(xmlRoot.ChildNodes.Item(i1).InnerText.ToString)
+                        objWriter.WriteLine(xmlRoot.ChildNodes.Item(i1).InnerText)
                     End If
                 Next
                 objWriter.WriteLine("")
