@@ -49,7 +49,7 @@ Partial Public Class Applist
     Friend WithEvents Panel3 As System.Windows.Forms.Panel
     Friend WithEvents Button45 As System.Windows.Forms.Button
 
-    Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Applist_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Every path ends in "/" so later names are appended with no separator; Windows accepts
         ' forward slashes.

@@ -32,7 +32,7 @@ Partial Public Class Applist_buttons
     Public continue_status As Boolean
     Public photo_first_time As Boolean
 
-    Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Applist_buttons_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         'Directories for settings file and user files
         dir = "C:/EvraNo Data Tracking Apps/"

@@ -201,7 +201,7 @@ Public Class S2S_new_month2
         Me.Close()
     End Sub
 
-    Private Sub new_month1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub S2S_new_month2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Pressing Enter runs Continue.
         Me.AcceptButton = Me.Button1
     End Sub

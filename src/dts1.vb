@@ -36,7 +36,7 @@ Partial Public Class dts1
     End Sub
 
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub dts1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         dir = "C:/"
         dirv3 = Applist.dirv3
         maindirprint = dirv3 & "print/"

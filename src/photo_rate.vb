@@ -12,7 +12,7 @@ Public Class photo_rate
         PictureBox1.ImageLocation = Nothing
     End Sub
 
-    Private Sub Form3_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub photo_rate_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         photo_index = 0
         Label7.Text = ""
         Me.TextBox1.Select()

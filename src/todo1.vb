@@ -212,7 +212,7 @@ Public Class todo1
 
     End Sub
 
-    Private Sub todo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub todo1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = dts.LabelApp.Text & " - To Do Lists and Reminders"
 
         fill_checklistboxes()

@@ -11,7 +11,7 @@ Public Class workflow1
     Dim tlp_main As New TableLayoutPanel
     Dim stages_count As Integer
 
-    Private Sub workflow_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub workflow1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = dts1.app_folder & " - Workflow Management"
         list_stages()
         ' This depends on list_stages having already filled ComboBox1.
