@@ -48,7 +48,7 @@ Public Class photo_book
             p1.SizeMode = PictureBoxSizeMode.StretchImage
             p1.ImageLocation = files1(i).FullName
             Dim i3 As Drawing.Image = Drawing.Image.FromFile(files1(i).FullName)
-            If ((i3.Width < i3.Height)) Then
+            If i3.Width < i3.Height Then
                 p1.Size = New Size(300, 400)
             Else
                 p1.Size = New Size(400, 300)

@@ -91,7 +91,7 @@ Public Class workflow
         If IO.File.Exists(dts.subdirkey + "stages/" & "00-Unassigned.xml") = False Then
             ' Opening and closing the writer leaves an empty file; only the file's existence marks
             ' a stage.
-            Dim xtwriter As New Xml.XmlTextWriter((dts.subdirkey + "stages/" & "00-Unassigned.xml"), Nothing)
+            Dim xtwriter As New Xml.XmlTextWriter(dts.subdirkey + "stages/" & "00-Unassigned.xml", Nothing)
             xtwriter.Close()
         End If
         Dim di As New IO.DirectoryInfo(dts.subdirkey + "stages/")
@@ -114,7 +114,7 @@ Public Class workflow
                 IO.Directory.CreateDirectory(dts.subdirkey + "stages/")
             End If
             If IO.File.Exists(dts.subdirkey + "stages/" & ComboBox2.Text & ".xml") = False Then
-                Dim xtwriter As New Xml.XmlTextWriter((dts.subdirkey + "stages/" & ComboBox2.Text & ".xml"), Nothing)
+                Dim xtwriter As New Xml.XmlTextWriter(dts.subdirkey + "stages/" & ComboBox2.Text & ".xml", Nothing)
                 xtwriter.Close()
                 MsgBox("Stage Added")
                 list_stages()
@@ -207,9 +207,9 @@ Public Class workflow
                         ' left untouched without a message.
                         If IO.File.Exists(dts.subdir & NewCLB_Item) = False And IO.File.Exists(dts.subdir & OldCLB_Item) = True Then
                             'unique copy
-                            IO.File.Copy((dts.subdir & OldCLB_Item), dts.subdir & NewCLB_Item)
+                            IO.File.Copy(dts.subdir & OldCLB_Item, dts.subdir & NewCLB_Item)
                             'delete original file
-                            IO.File.Delete((dts.subdir & OldCLB_Item))
+                            IO.File.Delete(dts.subdir & OldCLB_Item)
                         End If
 
                         ' move the encrypted copy as well
