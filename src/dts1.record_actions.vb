@@ -371,7 +371,7 @@ Partial Public Class dts1
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
         If MsgBox("If all data has been saved, please click ok to quit", MsgBoxStyle.OkCancel, "Exit Data Tracking Apps") = MsgBoxResult.Ok Then
             Me.Close()
-            System.Windows.Forms.Application.Exit()
+            End
         End If
     End Sub
 
